@@ -1,0 +1,81 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+    Implements IMessageFilter
+
+    Friend WithEvents LedCountdownClock As GMS.Instruments.NumericLed.LEDCountdownClock
+    Friend WithEvents BestTime1 As GMS.Instruments.NumericLed.NumericLed
+    Friend WithEvents BestTime2 As GMS.Instruments.NumericLed.NumericLed
+    Friend WithEvents BestTime3 As GMS.Instruments.NumericLed.NumericLed
+    Friend WithEvents BestTime4 As GMS.Instruments.NumericLed.NumericLed
+    Friend WithEvents BestTime5 As GMS.Instruments.NumericLed.NumericLed
+    Friend WithEvents BestTime6 As GMS.Instruments.NumericLed.NumericLed
+    Friend WithEvents BottomToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents TopToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents RightToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents LeftToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents ContentPanel As System.Windows.Forms.ToolStripContentPanel
+    Friend WithEvents Fuel1 As GMS.Instruments.AGauge.AGauge
+    Friend WithEvents Caption1 As GMS.Instruments.Common.Caption
+    Friend WithEvents AngularScale1 As GMS.Instruments.AGauge.AngularScale
+    Friend WithEvents Annular1 As GMS.Instruments.Common.Annular
+    Friend WithEvents Annular2 As GMS.Instruments.Common.Annular
+    Friend WithEvents Needle1 As GMS.Instruments.AGauge.Needle
+    Friend WithEvents AngularTick1 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents AngularTick2 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents Fuel2 As GMS.Instruments.AGauge.AGauge
+    Friend WithEvents Caption2 As GMS.Instruments.Common.Caption
+    Friend WithEvents AngularScale2 As GMS.Instruments.AGauge.AngularScale
+    Friend WithEvents Annular3 As GMS.Instruments.Common.Annular
+    Friend WithEvents Annular4 As GMS.Instruments.Common.Annular
+    Friend WithEvents Needle2 As GMS.Instruments.AGauge.Needle
+    Friend WithEvents AngularTick3 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents AngularTick4 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents Fuel3 As GMS.Instruments.AGauge.AGauge
+    Friend WithEvents Caption3 As GMS.Instruments.Common.Caption
+    Friend WithEvents AngularScale3 As GMS.Instruments.AGauge.AngularScale
+    Friend WithEvents Annular5 As GMS.Instruments.Common.Annular
+    Friend WithEvents Annular6 As GMS.Instruments.Common.Annular
+    Friend WithEvents Needle3 As GMS.Instruments.AGauge.Needle
+    Friend WithEvents AngularTick5 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents AngularTick6 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents Caption4 As GMS.Instruments.Common.Caption
+    Friend WithEvents AngularScale4 As GMS.Instruments.AGauge.AngularScale
+    Friend WithEvents Annular7 As GMS.Instruments.Common.Annular
+    Friend WithEvents Annular8 As GMS.Instruments.Common.Annular
+    Friend WithEvents Needle4 As GMS.Instruments.AGauge.Needle
+    Friend WithEvents AngularTick7 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents AngularTick8 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents Fuel4 As GMS.Instruments.AGauge.AGauge
+    Friend WithEvents Caption5 As GMS.Instruments.Common.Caption
+    Friend WithEvents AngularScale5 As GMS.Instruments.AGauge.AngularScale
+    Friend WithEvents Annular9 As GMS.Instruments.Common.Annular
+    Friend WithEvents Annular10 As GMS.Instruments.Common.Annular
+    Friend WithEvents Needle5 As GMS.Instruments.AGauge.Needle
+    Friend WithEvents AngularTick9 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents AngularTick10 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents Fuel5 As GMS.Instruments.AGauge.AGauge
+    Friend WithEvents Caption6 As GMS.Instruments.Common.Caption
+    Friend WithEvents AngularScale6 As GMS.Instruments.AGauge.AngularScale
+    Friend WithEvents Annular11 As GMS.Instruments.Common.Annular
+    Friend WithEvents Annular12 As GMS.Instruments.Common.Annular
+    Friend WithEvents Needle6 As GMS.Instruments.AGauge.Needle
+    Friend WithEvents AngularTick11 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents AngularTick12 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents Fuel6 As GMS.Instruments.AGauge.AGauge
+    Friend WithEvents Caption7 As GMS.Instruments.Common.Caption
+    Friend WithEvents AngularScale7 As GMS.Instruments.AGauge.AngularScale
+    Friend WithEvents Annular13 As GMS.Instruments.Common.Annular
+    Friend WithEvents Annular14 As GMS.Instruments.Common.Annular
+    Friend WithEvents Needle7 As GMS.Instruments.AGauge.Needle
+    Friend WithEvents AngularTick13 As GMS.Instruments.Common.AngularTick
+    Friend WithEvents AngularTick14 As GMS.Instruments.Common.AngularTick
+
+    Friend WithEvents TraceMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents LightsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Pitlane1 As GMS.Instruments.LED.LED
+    Friend WithEvents Pitlane2 As GMS.Instruments.LED.LED
+    Friend WithEvents Pitlane3 As GMS.Instruments.LED.LED
+    Friend WithEvents Pitlane4 As GMS.Instruments.LED.LED
+
+End Class
