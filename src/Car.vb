@@ -127,7 +127,7 @@ Public Class Car
                     ' Entry clears the moving count and exit clears the stop count, so each pit
                     ' stay starts refuel detection fresh.
                     RefuelGoCount = 0
-                    PlaySound(SoundEvent.PitEntry, DriverPronouced)
+                    PlaySound(SoundPitlane, DriverPronouced)
                 Else
                     Dim pitExitTime As DateTime = Now
                     MainPB.TraceFileComment("EVENT: pit exit, ID = " & ID & ", TIME = " & pitExitTime.ToString & ", PIT DURATION = " & pitExitTime.Subtract(pitEntryTime).TotalMilliseconds & "ms")
@@ -922,7 +922,7 @@ Public Class Car
             FuelEmpty = False
             FuelLow = False
             If Not FuelFull Then
-                PlaySound(SoundEvent.FuelTankFull, DriverPronouced)
+                PlaySound(SoundPitGo, DriverPronouced)
                 FuelFull = True
             End If
             If MySettings.BlackBackground AndAlso FuelControl.Scales(0).Needles(0).BackColor <> Color.White Then
@@ -945,14 +945,14 @@ Public Class Car
             If Not FuelLow Then
                 FuelLow = True
                 FuelControl.Scales(0).Needles(0).BackColor = Color.Red
-                PlaySound(SoundEvent.FuelTankLow, DriverPronouced)
+                PlaySound(SoundPitStop, DriverPronouced)
             End If
         ElseIf Fuel <= 0 Then
             Fuel = 0
             FuelFull = False
             FuelLow = True
             If Not FuelEmpty Then
-                PlaySound(SoundEvent.FuelTankEmpty, DriverPronouced)
+                PlaySound(SoundRaceExit, DriverPronouced)
                 FuelEmpty = True
                 ' DisableOnEmpty: 0 leaves the car running, 1 reapplies the throttle setting, 2
                 ' disables the car.

@@ -334,12 +334,12 @@ Partial Public Class MainForm
         Cursor.Current = Cursors.WaitCursor
 
         'This will load 6 car names
-        Cars.Item(1).LoadData(CInt(My.Settings.Car1), CInt(My.Settings.Driver1), CInt(My.Settings.Throttle1))
-        Cars.Item(2).LoadData(CInt(My.Settings.Car2), CInt(My.Settings.Driver2), CInt(My.Settings.Throttle2))
-        Cars.Item(3).LoadData(CInt(My.Settings.Car3), CInt(My.Settings.Driver3), CInt(My.Settings.Throttle3))
-        Cars.Item(4).LoadData(CInt(My.Settings.Car4), CInt(My.Settings.Driver4), CInt(My.Settings.Throttle4))
-        Cars.Item(5).LoadData(CInt(My.Settings.Car5), CInt(My.Settings.Driver5), CInt(My.Settings.Throttle5))
-        Cars.Item(6).LoadData(CInt(My.Settings.Car6), CInt(My.Settings.Driver6), CInt(My.Settings.Throttle6))
+        Cars(1).LoadData(CInt(MySettings.Car1), CInt(MySettings.Driver1), CInt(MySettings.Throttle1))
+        Cars(2).LoadData(CInt(MySettings.Car2), CInt(MySettings.Driver2), CInt(MySettings.Throttle2))
+        Cars(3).LoadData(CInt(MySettings.Car3), CInt(MySettings.Driver3), CInt(MySettings.Throttle3))
+        Cars(4).LoadData(CInt(MySettings.Car4), CInt(MySettings.Driver4), CInt(MySettings.Throttle4))
+        Cars(5).LoadData(CInt(MySettings.Car5), CInt(MySettings.Driver5), CInt(MySettings.Throttle5))
+        Cars(6).LoadData(CInt(MySettings.Car6), CInt(MySettings.Driver6), CInt(MySettings.Throttle6))
 
         'change the foreground colours of the labels and LED(s)
         For Each MyCar As Car In Cars

@@ -110,6 +110,46 @@ Module MainModule
 
     Public Declare Function timeEndPeriod Lib "winmm.dll" (ByVal uPeriod As Int32) As Int32
 
+    ''' <summary>
+    ''' Program start: the licence check, then the shared objects every part reads, the powerbase
+    ''' and car events joined to the race handlers of the same name, and the main window.
+    ''' </summary>
+    Sub Main()
+        Dim RootKey As String = "HKEY_CURRENT_USER\Software\SSD Console"
+        Dim c As Car
+
+        Application.EnableVisualStyles()
+        ProgramLicensedUser = My.Computer.Registry.GetValue(RootKey, "User", "")
+        ProgramLicensed = CheckKey(ProgramLicensedUser, My.Computer.Registry.GetValue(RootKey, "License", ""))
+        If Not ProgramLicensed Then LicenseForm.ShowDialog()
+        If Not ProgramLicensed Then Exit Sub
+
+        MySettings = New RegistrySettings
+        MySettings.Load()
+        Race = New RaceControl
+        synth = New SpeechSynthesizer
+        MusicLibrary = New csMusicLibrary
+        Cars = New CarCollection
+        For i As Integer = 1 To 6
+            c = New Car
+            c.ID = i
+            AddHandler c.PitDataReceived, AddressOf Race.PitDataReceived
+            Cars.Add(c)
+        Next
+        MainPB = New Powerbase
+        MainPB.Name = "SF"
+        PLPB = New Powerbase
+        PLPB.Name = "PL"
+        For Each pb As Powerbase In New Powerbase() {MainPB, PLPB}
+            AddHandler pb.CarDataReceived, AddressOf Race.CarDataReceived
+            AddHandler pb.RaceDataReceived, AddressOf Race.RaceDataReceived
+            AddHandler pb.EEPROMDataReceived, AddressOf Race.EEPROMDataReceived
+            AddHandler pb.TrackCallDataReceived, AddressOf Race.TrackCallDataReceived
+            AddHandler pb.PitDataReceived, AddressOf Race.PitDataReceived
+        Next
+        Application.Run(MainForm)
+    End Sub
+
     Function TestTable(ByVal TableList As DataTable, ByVal TableName As String) As Boolean
         Dim i As Integer
         For i = 0 To TableList.Rows.Count - 1

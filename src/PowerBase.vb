@@ -881,7 +881,7 @@ Public Class Powerbase
                                         End If
 
                                         ' send car data event
-                                        carinfo = New CarData(Cars(bytenum), jumper, pitentry, distance, (data(bytenum)(5) And &H3F), speed, pump, brake)
+                                        carinfo = New CarData(Cars(bytenum + 1), jumper, pitentry, distance, (data(bytenum)(5) And &H3F), speed, pump, brake)
                                         Race.CarDataQueue.Produce(carinfo)
                                         RaiseEvent CarDataReceived()
 
@@ -897,7 +897,7 @@ Public Class Powerbase
                                             ' this car is not in their pit, what about the expected cars on pit entry
                                             ' there should only be a stuck car if they pass the death start timer length
                                             If (MySettings.AutoTrackCallEnabled = True) AndAlso (MySettings.AutoTrackCallTime > 0) AndAlso (speed < 10) AndAlso (pump = False) AndAlso _
-                                            (Cars(bytenum).PaceCar = False) AndAlso (Cars(bytenum).Pitlane = False) AndAlso (racemode = RaceControl.RaceModes.RaceRun) AndAlso (Race(Cars(bytenum)) = True) Then
+                                            (Cars(bytenum + 1).PaceCar = False) AndAlso (Cars(bytenum + 1).Pitlane = False) AndAlso (racemode = RaceControl.RaceModes.RaceRun) AndAlso (Race(Cars(bytenum + 1)) = True) Then
 
                                                 ' this car has stopped, track running and race running
                                                 ' update the stop timer for this car; if it reaches the auto track call time
@@ -924,7 +924,7 @@ Public Class Powerbase
                                     If stuck <> tctoggle OrElse cardriver <> tcindex Then
                                         tctoggle = stuck
                                         tcindex = cardriver
-                                        tcdata = New TrackCallData(tctoggle, Cars(tcindex), expintake)
+                                        tcdata = New TrackCallData(tctoggle, Cars(tcindex + 1), expintake)
                                         Race.TrackCallDataQueue.Produce(tcdata)
                                         RaiseEvent TrackCallDataReceived()
                                     End If
@@ -941,7 +941,7 @@ Public Class Powerbase
                                     If distance > 0 Then
                                         ' pit class pulse
                                         ' send pit control event
-                                        pitinfo = New PitData(Cars(rec), True)
+                                        pitinfo = New PitData(Cars(rec + 1), True)
                                         Race.PitDataQueue.Produce(pitinfo)
                                         RaiseEvent PitDataReceived()
                                     End If

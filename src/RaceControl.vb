@@ -659,7 +659,7 @@ Public Class RaceControl
             Else
                 Select Case RaceMode
                     Case RaceModes.RaceRun, RaceModes.RaceStart, RaceModes.RaceEnd
-                        c.DiffControl.Text = c.Diff(pCarsOrder(pos - 1))
+                        c.DiffControl.Text = c(pCarsOrder(pos - 1))
                     Case RaceModes.Qualify
                         c.DiffControl.Text = c.QualifyDifferenceStr(pCarsOrder(pos - 1))
                 End Select

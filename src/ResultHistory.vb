@@ -979,6 +979,33 @@ Partial Public Class ResultHistory
         Return magMsd * mag10
     End Function
 
+    ''' <summary>
+    ''' Puts a text label with its value at each point of the curve.
+    ''' </summary>
+    Private Sub AddCurveLabels(ByVal pane As GraphPane, ByVal curve As LineItem)
+        Dim coords As CoordType = IIf(curve.IsY2Axis, CoordType.AxisXY2Scale, CoordType.AxisXYScale)
+        For i As Integer = 0 To curve.Points.Count - 1
+            AddPointLabel(pane, curve.Points(i).Y, curve.Points(i).X, curve.Points(i).Y, coords)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Puts a text label with its value at the end of each bar; a bar on the Y base has its value in X.
+    ''' </summary>
+    Private Sub AddBarLabels(ByVal pane As GraphPane, ByVal bar As BarItem)
+        For i As Integer = 0 To bar.Points.Count - 1
+            AddPointLabel(pane, IIf(pane.BarSettings.Base = BarBase.Y, bar.Points(i).X, bar.Points(i).Y), bar.Points(i).X, bar.Points(i).Y, CoordType.AxisXYScale)
+        Next
+    End Sub
+
+    Private Sub AddPointLabel(ByVal pane As GraphPane, ByVal value As Double, ByVal x As Double, ByVal y As Double, ByVal coords As CoordType)
+        Dim label As New TextObj(value.ToString("0.###"), x, y, coords, AlignH.Center, AlignV.Bottom)
+        label.FontSpec.Size = 8
+        label.FontSpec.Border.IsVisible = False
+        label.FontSpec.Fill.IsVisible = False
+        pane.GraphObjList.Add(label)
+    End Sub
+
     Private Sub Graph4_ZoomEvent(ByVal sender As ZedGraph.ZedGraphControl, ByVal oldState As ZedGraph.ZoomState, ByVal newState As ZedGraph.ZoomState) Handles Graph4.ZoomEvent
         Dim y2Increments As Decimal
 
