@@ -10,6 +10,8 @@ dotnet build stubs/Powerbase/Powerbase.vbproj -nologo -v q
 db="${SSD_DB:-$HOME/SSDConsole.mdb}"
 [ -f "$db" ] || { sqlite3 "$db" < src/Database.sql; echo "Database made: $db (pick it in File > Preferences)"; }
 bash stubs/Powerbase/start-units.sh "${1:-stubs/Powerbase/example.txt}"
+# Mono's local application data folder (the licence's trial file) may not exist yet on Linux.
+mkdir -p "${XDG_DATA_HOME:-$HOME/.local/share}"
 export MONO_IOMAP=all
 if [ -n "${DISPLAY:-}" ]; then
   mono src/bin/Debug/net48/SSDConsole.exe
