@@ -90,7 +90,7 @@ Public Class RaceControl
     Public ReadOnly Property RaceLeader() As Car
         Get
             If pCarsOrder.Count > 0 Then
-                Return pCarsOrder(1)
+                Return pCarsOrder.Item(0)
             Else
                 Return Nothing
             End If
@@ -659,9 +659,9 @@ Public Class RaceControl
             Else
                 Select Case RaceMode
                     Case RaceModes.RaceRun, RaceModes.RaceStart, RaceModes.RaceEnd
-                        c.DiffControl.Text = c(pCarsOrder(pos - 1))
+                        c.DiffControl.Text = c(pCarsOrder.Item(pos - 1))
                     Case RaceModes.Qualify
-                        c.DiffControl.Text = c.QualifyDifferenceStr(pCarsOrder(pos - 1))
+                        c.DiffControl.Text = c.QualifyDifferenceStr(pCarsOrder.Item(pos - 1))
                 End Select
             End If
             ' laps
