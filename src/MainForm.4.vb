@@ -147,6 +147,9 @@ Module MainModule
             AddHandler pb.TrackCallDataReceived, AddressOf Race.TrackCallDataReceived
             AddHandler pb.PitDataReceived, AddressOf Race.PitDataReceived
         Next
+        ' The window's handle is made before it runs: under Mono a handle made while showing is
+        ' not seen as another thread's during Load, where auto-connect starts the powerbase.
+        Dim handle As IntPtr = MainForm.Handle
         Application.Run(MainForm)
     End Sub
 
