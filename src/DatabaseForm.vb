@@ -40,6 +40,8 @@ Public Class DatabaseForm
             carTable = New DataTable
             carAdapter.Fill(carTable)
             carTable.Columns("ID").ColumnMapping = MappingType.Hidden
+            ' Car.LoadData reads COLOUR without a null check, so a new car starts with a colour.
+            carTable.Columns("COLOUR").DefaultValue = Color.Red.ToArgb
             CarSource.DataSource = carTable
             CarGrid.DataSource = CarSource
 
@@ -102,6 +104,18 @@ Public Class DatabaseForm
         TrackSource.EndEdit()
         ThrottleSource.EndEdit()
         If (conn.State = ConnectionState.Open) Then
+            ' Race settings and the cars read each name as a string, so a row without one is refused.
+            For Each page As TabPage In Tabs.TabPages
+                Tabs.SelectedTab = page
+                Dim column As String = If(page Is CarPage, "DESCRIPTION", "NAME")
+                For Each row As DataRowView In ShownSource()
+                    If row(column).ToString.Trim = "" Then
+                        MsgBox("Each row on the " & page.Text & " page needs a " & column & ".")
+                        ShownSource().Position = ShownSource().IndexOf(row)
+                        Exit Sub
+                    End If
+                Next
+            Next
             carAdapter.Update(carTable)
             driverAdapter.Update(driverTable)
             trackAdapter.Update(trackTable)

@@ -164,7 +164,7 @@ Partial Public Class MainForm
             MainPB.Open(MySettings.SFPort, Powerbase.PBType.StartFinish, False)
             ' The text "None" means no pit lane port is configured. A PLType other than 1 or 2
             ' opens no pit lane powerbase.
-            If MySettings.PLPort <> "None" Then
+            If MainPB.IsOpen AndAlso MySettings.PLPort <> "None" Then
                 Select Case MySettings.PLType
                     Case 1
                         PLPB.Open(MySettings.PLPort, Powerbase.PBType.PitEntry, MySettings.PLPro)

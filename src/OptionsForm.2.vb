@@ -103,11 +103,12 @@ Partial Public Class OptionsForm
         FuelLoadCheckBox.Checked = MySettings.FuelLoadEnabled
         If MySettings.FuelModel = 1 Then
             ThrottleSimulation.Checked = True
+            FuelPitlaneThrottle.Value = MySettings.FuelPitlane
         Else
             PowerSimulation.Checked = True
+            FuelPitlanePower.Value = Math.Max(MySettings.FuelPitlane, FuelPitlanePower.Minimum)
         End If
         Fuel100.Value = MySettings.Fuel100
-        FuelPitlaneThrottle.Value = MySettings.FuelPitlane
         Fuel0.Value = MySettings.Fuel0
         Fuel25.Value = MySettings.Fuel25
         Fuel50.Value = MySettings.Fuel50

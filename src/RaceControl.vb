@@ -812,9 +812,7 @@ Public Class RaceControl
                             Case True
                                 ' track call button pressed
                                 If data.AutoTrackCall = False OrElse (Race.RaceActive(c) = True And c.PaceCar = False) Then
-                                    ' Assigned to the field rather than TrackCall, so the setter's
-                                    ' lights, clock and order snapshot do not run here.
-                                    pTrackCall = True
+                                    TrackCall = True
                                     If data.AutoTrackCall = True Then
                                         MainPB.PauseRace()
                                     End If
@@ -828,7 +826,7 @@ Public Class RaceControl
                                 If AutoTrackCall = True And MySettings.TrackCallBit = True Then
                                     MainPB.ResumeRace()
                                 End If
-                                pTrackCall = False
+                                TrackCall = False
                                 pAutoTrackCall = False
                         End Select
                     Else
@@ -838,7 +836,7 @@ Public Class RaceControl
                                 If AutoTrackCall = True And MySettings.TrackCallBit = True Then
                                     MainPB.ResumeRace()
                                 End If
-                                pTrackCall = False
+                                TrackCall = False
                                 pAutoTrackCall = False
                             End If
                         End If

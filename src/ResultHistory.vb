@@ -401,7 +401,7 @@ Partial Public Class ResultHistory
         Graph2.GraphPane.XAxis.MajorTic.IsBetweenLabels = True
         Graph2.GraphPane.XAxis.Type = AxisType.Text
 
-        Graph2.GraphPane.BarSettings.Type = BarType.Stack
+        Graph2.GraphPane.BarSettings.Type = BarType.Cluster
 
         ' Build labels
         cnt = 0
