@@ -4,7 +4,7 @@
 ''' two pseudo-terminal pairs made with socat, its scenario written line by line to its standard
 ''' input. Mono's SerialPort opens a pty only with stubs/Powerbase/ptyshim.c preloaded.
 ''' </summary>
-Public Class PowerbaseTests
+Partial Public Class PowerbaseTests
     Implements IDisposable
 
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
