@@ -1,8 +1,7 @@
 ''' <summary>
 ''' The serial protocol the racing jobs rest on: the console's Powerbase and RaceControl joined as
 ''' Sub Main joins them, the main window running, and the powerbase stand-in (stubs/Powerbase) on
-''' two pseudo-terminal pairs made with socat, its scenario written line by line to its standard
-''' input. Mono's SerialPort opens a pty only with stubs/Powerbase/ptyshim.c preloaded.
+''' the two pseudo-terminals it makes, its scenario written line by line to its standard input. Mono's SerialPort opens a pty only with stubs/Powerbase/ptyshim.c preloaded.
 ''' </summary>
 Partial Public Class PowerbaseTests
     Implements IDisposable
@@ -33,13 +32,10 @@ Partial Public Class PowerbaseTests
             root = Path.GetDirectoryName(root)
         Loop
         Dim exe As String = Directory.GetFiles(Path.Combine(root, "stubs", "Powerbase", "bin"), "Powerbase.exe", SearchOption.AllDirectories)(0)
-        For Each name As String In {"sf", "pl"}
-            Start("socat", String.Format("pty,raw,echo=0,link={0}/{1} pty,raw,echo=0,link={0}/{1}-unit", dir, name))
-        Next
-        Do Until File.Exists(Path.Combine(dir, "sf-unit")) AndAlso File.Exists(Path.Combine(dir, "pl-unit"))
+        unit = Start("mono", String.Format("""{0}"" --sf {1}/sf --pl {1}/pl", exe, dir))
+        Do Until File.Exists(Path.Combine(dir, "sf")) AndAlso File.Exists(Path.Combine(dir, "pl"))
             Threading.Thread.Sleep(50)
         Loop
-        unit = Start("mono", String.Format("""{0}"" --sf {1}/sf-unit --pl {1}/pl-unit", exe, dir))
         For Each line As String In scenario
             unit.StandardInput.WriteLine(line)
         Next

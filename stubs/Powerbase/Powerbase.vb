@@ -1,9 +1,9 @@
 ' Stand-in for the track's powerbase units, written from the console's Powerbase class
 ' (src/PowerBase.vb): the start/finish unit ("SF") and the pit lane unit ("PL", a PitEntry /
-' PitEntryExit unit, or a Pit-Pro once the console sends it light bytes). It opens the far ends of
-' two pseudo-terminal pairs (see start-units.sh), runs the cars from a scenario, sends the status
-' frames and shadow RAM replies the console's ReadInput / ReadInputPLPro parse, and prints each
-' command received and each lap reported.
+' PitEntryExit unit, or a Pit-Pro once the console sends it light bytes). Each unit is the master
+' of a pseudo-terminal whose slave PATH links to (see start-units.sh); it runs the cars from a
+' scenario, sends the status frames and shadow RAM replies the console's ReadInput /
+' ReadInputPLPro parse, and prints each command received and each lap reported.
 ' Usage: mono Powerbase.exe [--sf PATH] [--pl PATH] [SCENARIO]     (no SCENARIO: standard input)
 ' Scenario lines: [at SECONDS] COMMAND, # starts a comment. Commands: car N lap MS throttle T,
 ' car N stop, car N pit S, car N stall S, car N trackcall S, car N brake S, mode M, pitlane N.
@@ -21,7 +21,13 @@ Module Powerbase
     ' start-light time: race mode 5 turns to 4 after it
     Const StartLightMs As Integer = 4000
 
-    Declare Function tcflush Lib "libc" (ByVal fd As Integer, ByVal queue As Integer) As Integer
+    Declare Function posix_openpt Lib "libc" (ByVal flags As Integer) As Integer
+    Declare Function grantpt Lib "libc" (ByVal fd As Integer) As Integer
+    Declare Function unlockpt Lib "libc" (ByVal fd As Integer) As Integer
+    Declare Function ptsname Lib "libc" (ByVal fd As Integer) As IntPtr
+    Declare Function symlink Lib "libc" (ByVal target As String, ByVal link As String) As Integer
+    Declare Function ReadFd Lib "libc" Alias "read" (ByVal fd As Integer, ByVal buf As Byte(), ByVal count As IntPtr) As IntPtr
+    Declare Function WriteFd Lib "libc" Alias "write" (ByVal fd As Integer, ByVal buf As Byte(), ByVal count As IntPtr) As IntPtr
 
     Private Sync As New Object
     Private Clock As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
@@ -29,7 +35,7 @@ Module Powerbase
     Private Mode As Integer, Paused, EndPending, Endurance As Boolean, Limit As Integer, StartAt, RunMs As Long
     Private RamRequested, PitPro As Boolean, LastCommandAt As Long
     Private PitQueue As New List(Of Integer)
-    Private SfOut, PlOut As IO.FileStream
+    Private SfOut, PlOut As Integer
 
     Sub Main(ByVal args As String())
         Dim scenario As IO.TextReader = Console.In
@@ -61,28 +67,33 @@ Module Powerbase
         Console.Out.Flush()
     End Sub
 
-    ' A pty opens as a file; reads and writes use separate streams so the read thread can block.
-    Function OpenPort(ByVal path As String, ByVal name As String) As IO.FileStream
-        Dim inp As New IO.FileStream(path, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite, 1)
-        Dim t As New Threading.Thread(Sub() ReadPort(inp, name)) With {.IsBackground = True}
+    ' Makes a pseudo-terminal (non-blocking master: O_RDWR, O_NOCTTY, O_NONBLOCK), puts its slave in
+    ' raw mode and links path to it. The kernel drops what the master wrote before the slave was
+    ' opened, and at each new open, as a serial line drops what arrives while no one has the port
+    ' open; the master's reads fail while the slave is closed.
+    Function OpenPort(ByVal path As String, ByVal name As String) As Integer
+        Dim fd As Integer = posix_openpt(&H902)
+        If fd < 0 OrElse grantpt(fd) <> 0 OrElse unlockpt(fd) <> 0 Then Throw New IO.IOException("no pseudo-terminal for " & name)
+        Dim slave As String = Runtime.InteropServices.Marshal.PtrToStringAnsi(ptsname(fd))
+        Process.Start("stty", "-F " & slave & " raw -echo").WaitForExit()
+        IO.File.Delete(path)
+        symlink(slave, path)
+        Dim t As New Threading.Thread(Sub() ReadPort(fd, name)) With {.IsBackground = True}
         t.Start()
-        Return New IO.FileStream(path, IO.FileMode.Open, IO.FileAccess.Write, IO.FileShare.ReadWrite, 1)
+        Return fd
     End Function
 
-    ' Output not yet taken by the other end is dropped first, as a serial line drops what no one
-    ' reads, so a console that opens its port later gets current frames only.
-    Sub Send(ByVal port As IO.FileStream, ByVal data As List(Of Byte))
-        If port Is Nothing OrElse data.Count = 0 Then Exit Sub
-        tcflush(port.SafeFileHandle.DangerousGetHandle().ToInt32(), 1)
-        port.Write(data.ToArray(), 0, data.Count)
-        port.Flush()
+    ' What the other end does not take (a full buffer) is dropped, as on a serial line.
+    Sub Send(ByVal port As Integer, ByVal data As List(Of Byte))
+        If port = 0 OrElse data.Count = 0 Then Exit Sub
+        WriteFd(port, data.ToArray(), New IntPtr(data.Count))
     End Sub
 
-    Sub ReadPort(ByVal inp As IO.FileStream, ByVal name As String)
+    Sub ReadPort(ByVal fd As Integer, ByVal name As String)
         Dim buf As New List(Of Byte), b(511) As Byte, n As Integer
         Do
-            n = inp.Read(b, 0, b.Length)
-            If n <= 0 Then Threading.Thread.Sleep(50) : Continue Do
+            n = ReadFd(fd, b, New IntPtr(b.Length)).ToInt32()
+            If n <= 0 Then Threading.Thread.Sleep(20) : Continue Do
             buf.AddRange(b.Take(n))
             SyncLock Sync
                 If name = "PL" Then

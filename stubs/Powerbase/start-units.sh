@@ -1,7 +1,7 @@
 #!/bin/sh
-# Starts the powerbase stand-in (Powerbase.exe) on two pseudo-terminal pairs made with socat:
-#   /dev/ttyUSB90 <-> /tmp/ssd-sf   start/finish unit (pick /dev/ttyUSB90 in Settings)
-#   /dev/ttyUSB91 <-> /tmp/ssd-pl   pit lane unit     (pick /dev/ttyUSB91 in Settings)
+# Starts the powerbase stand-in (Powerbase.exe) on two pseudo-terminals it makes and links:
+#   /dev/ttyUSB90   start/finish unit (pick /dev/ttyUSB90 in Settings)
+#   /dev/ttyUSB91   pit lane unit     (pick /dev/ttyUSB91 in Settings)
 # Usage: start-units.sh [SCENARIO [LOG]]
 #   SCENARIO defaults to example.txt beside this script, LOG to $UNITS_DIR/powerbase.log;
 #   UNITS_DIR (default /tmp/ssd-units) gets the build, ptyshim.so and the pids of what it starts
@@ -14,21 +14,17 @@ scenario=$(realpath "${1:-$here/example.txt}")
 mkdir -p "$dir"
 log=${2:-$dir/powerbase.log}
 if [ -f "$dir/pids" ]; then kill $(cat "$dir/pids") 2>/dev/null || true; rm -f "$dir/pids"; sleep 0.5; fi
-rm -f /dev/ttyUSB90 /dev/ttyUSB91 /tmp/ssd-sf /tmp/ssd-pl
+rm -f /dev/ttyUSB90 /dev/ttyUSB91
 if [ ! -f "$dir/bin/Powerbase.exe" ] || [ "$here/Powerbase.vb" -nt "$dir/bin/Powerbase.exe" ]; then
     mkdir -p "$dir/src"
     cp "$here/Powerbase.vb" "$here/Powerbase.vbproj" "$dir/src/"
     dotnet build "$dir/src/Powerbase.vbproj" -c Release -o "$dir/bin" --nologo -v q >&2
 fi
 [ -f "$dir/ptyshim.so" ] && [ "$dir/ptyshim.so" -nt "$here/ptyshim.c" ] || gcc -shared -fPIC -o "$dir/ptyshim.so" "$here/ptyshim.c" -ldl
-socat pty,raw,echo=0,link=/dev/ttyUSB90 pty,raw,echo=0,link=/tmp/ssd-sf >"$dir/socat-sf.log" 2>&1 &
-echo $! >>"$dir/pids"
-socat pty,raw,echo=0,link=/dev/ttyUSB91 pty,raw,echo=0,link=/tmp/ssd-pl >"$dir/socat-pl.log" 2>&1 &
+mono "$dir/bin/Powerbase.exe" --sf /dev/ttyUSB90 --pl /dev/ttyUSB91 "$scenario" >"$log" 2>&1 </dev/null &
 echo $! >>"$dir/pids"
 n=0
-while [ ! -e /tmp/ssd-sf ] || [ ! -e /tmp/ssd-pl ] || [ ! -e /dev/ttyUSB90 ] || [ ! -e /dev/ttyUSB91 ]; do
-    n=$((n + 1)); [ $n -lt 50 ] || { echo "socat made no ptys, see $dir/socat-*.log" >&2; exit 1; }; sleep 0.1
+while [ ! -e /dev/ttyUSB90 ] || [ ! -e /dev/ttyUSB91 ]; do
+    n=$((n + 1)); [ $n -lt 100 ] || { echo "the stand-in made no ptys, see $log" >&2; exit 1; }; sleep 0.1
 done
-mono "$dir/bin/Powerbase.exe" --sf /tmp/ssd-sf --pl /tmp/ssd-pl "$scenario" >"$log" 2>&1 </dev/null &
-echo $! >>"$dir/pids"
 echo "$log"
