@@ -1,7 +1,8 @@
 ''' <summary>
 ''' The serial protocol the racing jobs rest on: the console's Powerbase and RaceControl joined as
 ''' Sub Main joins them, the main window running, and the powerbase stand-in (stubs/Powerbase) on
-''' the two pseudo-terminals it makes, its scenario written line by line to its standard input. Mono's SerialPort opens a pty only with stubs/Powerbase/ptyshim.c preloaded.
+''' the two pseudo-terminals it makes, its scenario written line by line to its standard input.
+''' Mono's SerialPort opens a pty only with stubs/Powerbase/ptyshim.c preloaded.
 ''' </summary>
 Partial Public Class PowerbaseTests
     Implements IDisposable
@@ -9,13 +10,12 @@ Partial Public Class PowerbaseTests
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Private ReadOnly started As New List(Of Process)
     Private ReadOnly heard As New List(Of String)
+    Private ReadOnly main As New MainWindow
     Private unit As Process
-    Private uiThread As Threading.Thread
     Private form As MainForm
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If form IsNot Nothing Then form.BeginInvoke(New Action(Sub() form.Close()))
-        If uiThread IsNot Nothing Then uiThread.Join(10000)
+        main.Dispose()
         For Each p As Process In started
             If Not p.HasExited Then p.Kill()
         Next
@@ -40,51 +40,19 @@ Partial Public Class PowerbaseTests
             unit.StandardInput.WriteLine(line)
         Next
 
-        Dim shown As New Threading.ManualResetEventSlim
-        uiThread = New Threading.Thread(
-            Sub()
-                MySettings = New RegistrySettings
-                MySettings.Load()
-                With MySettings
-                    .SFPort = Path.Combine(dir, "sf")
-                    .PLPort = "None"
-                    .AutoConnect = False
-                    .DBFile = ""
-                    .FuelLoadEnabled = False
-                    .DynamicBrake = True
-                    .AutoTrackCallEnabled = False
-                    .RaceType = RaceControl.RaceTypes.TypeGRP
-                    .RaceLimit = 50
-                    .QualifyTime = 5
-                End With
-                If settings IsNot Nothing Then settings(MySettings)
-                ' as Sub Main joins them
-                Race = New RaceControl
-                synth = New System.Speech.Synthesis.SpeechSynthesizer
-                MusicLibrary = New csMusicLibrary
-                Cars = New CarCollection
-                For i As Integer = 1 To 6
-                    Dim c As New Car With {.ID = i}
-                    AddHandler c.PitDataReceived, AddressOf Race.PitDataReceived
-                    Cars.Add(c)
-                Next
-                MainPB = New Powerbase With {.Name = "SF"}
-                PLPB = New Powerbase With {.Name = "PL"}
-                For Each pb As Powerbase In New Powerbase() {MainPB, PLPB}
-                    AddHandler pb.CarDataReceived, AddressOf Race.CarDataReceived
-                    AddHandler pb.RaceDataReceived, AddressOf Race.RaceDataReceived
-                    AddHandler pb.EEPROMDataReceived, AddressOf Race.EEPROMDataReceived
-                    AddHandler pb.TrackCallDataReceived, AddressOf Race.TrackCallDataReceived
-                    AddHandler pb.PitDataReceived, AddressOf Race.PitDataReceived
-                Next
-                form = SSDConsole.My.MyProject.Forms.MainForm
-                AddHandler form.Shown, Sub() shown.Set()
-                Windows.Forms.Application.Run(form)
-            End Sub)
-        uiThread.IsBackground = True
-        uiThread.SetApartmentState(Threading.ApartmentState.STA)
-        uiThread.Start()
-        Assert.True(shown.Wait(60000), "the main window did not open")
+        main.Start(Sub(s)
+                       With s
+                           .SFPort = Path.Combine(dir, "sf")
+                           .FuelLoadEnabled = False
+                           .DynamicBrake = True
+                           .AutoTrackCallEnabled = False
+                           .RaceType = RaceControl.RaceTypes.TypeGRP
+                           .RaceLimit = 50
+                           .QualifyTime = 5
+                       End With
+                       If settings IsNot Nothing Then settings(s)
+                   End Sub)
+        form = main.Form
         ' A port that does not open (no pty shim preloaded) shows a message box and times out here.
         form.BeginInvoke(New Action(Sub() form.ConnectMenuItem.PerformClick()))
         WaitFor(Function() Ui(Function() form.Text).Contains("Connected to PBPro v2.0a"))
@@ -112,11 +80,11 @@ Partial Public Class PowerbaseTests
     End Function
 
     Private Function Ui(Of T)(ByVal f As Func(Of T)) As T
-        Return CType(form.Invoke(f), T)
+        Return main.Ui(f)
     End Function
 
     Private Sub Ui(ByVal a As Action)
-        form.Invoke(a)
+        main.Ui(a)
     End Sub
 
     Private Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 20)
