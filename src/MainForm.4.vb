@@ -111,12 +111,10 @@ Module MainModule
     Public Declare Function timeEndPeriod Lib "winmm.dll" (ByVal uPeriod As Int32) As Int32
 
     ''' <summary>
-    ''' Program start: the licence check, then the shared objects every part reads, the powerbase
-    ''' and car events joined to the race handlers of the same name, and the main window.
+    ''' Program start: the licence check, the settings, the parts joined, and the main window.
     ''' </summary>
     Sub Main()
         Dim RootKey As String = "HKEY_CURRENT_USER\Software\SSD Console"
-        Dim c As Car
 
         Application.EnableVisualStyles()
         ProgramLicensedUser = My.Computer.Registry.GetValue(RootKey, "User", "")
@@ -126,6 +124,19 @@ Module MainModule
 
         MySettings = New RegistrySettings
         MySettings.Load()
+        JoinParts()
+        ' The window's handle is made before it runs: under Mono a handle made while showing is
+        ' not seen as another thread's during Load, where auto-connect starts the powerbase.
+        Dim handle As IntPtr = MainForm.Handle
+        Application.Run(MainForm)
+    End Sub
+
+    ''' <summary>
+    ''' The shared objects every part reads, with the powerbase and car events joined to the race
+    ''' handlers of the same name.
+    ''' </summary>
+    Sub JoinParts()
+        Dim c As Car
         Race = New RaceControl
         synth = New SpeechSynthesizer
         MusicLibrary = New csMusicLibrary
@@ -147,10 +158,6 @@ Module MainModule
             AddHandler pb.TrackCallDataReceived, AddressOf Race.TrackCallDataReceived
             AddHandler pb.PitDataReceived, AddressOf Race.PitDataReceived
         Next
-        ' The window's handle is made before it runs: under Mono a handle made while showing is
-        ' not seen as another thread's during Load, where auto-connect starts the powerbase.
-        Dim handle As IntPtr = MainForm.Handle
-        Application.Run(MainForm)
     End Sub
 
     Function TestTable(ByVal TableList As DataTable, ByVal TableName As String) As Boolean

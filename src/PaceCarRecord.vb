@@ -40,11 +40,10 @@ Public Class PaceCarRecord
             .PCThrottle.Calculate()
             .PCThrottle.Save(True)
 
-            'Edit the details
-            PaceCarEdit.SelectPaceCar(Me.CarID.Value, .PCThrottle.dRowID)
-
+            'Edit the details, selected once Show's Load has selected car 1
             PaceCarEdit.TopMost = True
             PaceCarEdit.Show()
+            PaceCarEdit.SelectPaceCar(Me.CarID.Value, .PCThrottle.dRowID)
             Me.Description.Text = ""
         End With
     End Sub

@@ -6,15 +6,9 @@ Public Class DatabaseTests
     Implements IDisposable
 
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-    Private ReadOnly db As String = Path.Combine(dir, "race.mdb")
+    Private ReadOnly db As String = MainWindow.NewDatabase(dir)
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        Dim src As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(src, "src", "Database.sql"))
-            src = Path.GetDirectoryName(src)
-        Loop
-        Sql(File.ReadAllText(Path.Combine(src, "src", "Database.sql")))
         MainModule.MySettings = New RegistrySettings With {.DBFile = db, .Track = 1}
     End Sub
 
@@ -22,17 +16,8 @@ Public Class DatabaseTests
         Directory.Delete(dir, True)
     End Sub
 
-    ''' <summary>
-    ''' Runs a script on the database with sqlite3 and returns what it prints.
-    ''' </summary>
     Private Function Sql(ByVal script As String, Optional ByVal file As String = Nothing) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & If(file, db) & """") With {
-            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-        p.StandardInput.Write(script)
-        p.StandardInput.Close()
-        Dim output As String = p.StandardOutput.ReadToEnd().Trim()
-        p.WaitForExit()
-        Return output
+        Return MainWindow.Sql(If(file, db), script)
     End Function
 
     <Fact>

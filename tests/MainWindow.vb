@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The main window on its own STA thread, its parts joined as Sub Main joins them, for the tests
-''' that drive its menus and dialogs. test.sh gives the tests a registry of their own
-''' (MONO_REGISTRY_PATH).
+''' that drive its menus and dialogs, and the temporary databases they use. test.sh gives the tests
+''' a registry of their own (MONO_REGISTRY_PATH).
 ''' </summary>
 Friend Class MainWindow
     Implements IDisposable
@@ -9,10 +9,43 @@ Friend Class MainWindow
     Private uiThread As Threading.Thread
     Public Form As MainForm
 
+    ''' <summary>
+    ''' Closes every window of its thread, the main window last; Mono keeps the others listed in
+    ''' OpenForms otherwise.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Form IsNot Nothing Then Form.BeginInvoke(New Action(Sub() Form.Close()))
+        If Form IsNot Nothing AndAlso Not Form.IsDisposed Then Form.BeginInvoke(New Action(Sub() Array.ForEach(Mine().Reverse().ToArray(), Sub(f) f.Close())))
         If uiThread IsNot Nothing Then uiThread.Join(10000)
     End Sub
+
+    ''' <summary>
+    ''' Makes race.mdb in the folder from src/Database.sql with sqlite3, as the start command makes
+    ''' the database, and returns its path.
+    ''' </summary>
+    Public Shared Function NewDatabase(ByVal dir As String) As String
+        Directory.CreateDirectory(dir)
+        Dim src As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(src, "src", "Database.sql"))
+            src = Path.GetDirectoryName(src)
+        Loop
+        Dim db As String = Path.Combine(dir, "race.mdb")
+        Sql(db, File.ReadAllText(Path.Combine(src, "src", "Database.sql")))
+        Return db
+    End Function
+
+    ''' <summary>
+    ''' Runs a script on the database with sqlite3, waiting while the program writes, and returns
+    ''' what it prints.
+    ''' </summary>
+    Public Shared Function Sql(ByVal db As String, ByVal script As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & db & """") With {
+            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+        p.StandardInput.Write(".timeout 10000" & vbLf & script)
+        p.StandardInput.Close()
+        Dim output As String = p.StandardOutput.ReadToEnd().Trim()
+        p.WaitForExit()
+        Return output
+    End Function
 
     ''' <summary>
     ''' Loads the saved settings, lets the test change them as if saved, and runs the main window.
@@ -31,25 +64,7 @@ Friend Class MainWindow
                     .LightIF = "None"
                 End With
                 If settings IsNot Nothing Then settings(MySettings)
-                ' as Sub Main joins them
-                Race = New RaceControl
-                synth = New System.Speech.Synthesis.SpeechSynthesizer
-                MusicLibrary = New csMusicLibrary
-                Cars = New CarCollection
-                For i As Integer = 1 To 6
-                    Dim c As New Car With {.ID = i}
-                    AddHandler c.PitDataReceived, AddressOf Race.PitDataReceived
-                    Cars.Add(c)
-                Next
-                MainPB = New Powerbase With {.Name = "SF"}
-                PLPB = New Powerbase With {.Name = "PL"}
-                For Each pb As Powerbase In New Powerbase() {MainPB, PLPB}
-                    AddHandler pb.CarDataReceived, AddressOf Race.CarDataReceived
-                    AddHandler pb.RaceDataReceived, AddressOf Race.RaceDataReceived
-                    AddHandler pb.EEPROMDataReceived, AddressOf Race.EEPROMDataReceived
-                    AddHandler pb.TrackCallDataReceived, AddressOf Race.TrackCallDataReceived
-                    AddHandler pb.PitDataReceived, AddressOf Race.PitDataReceived
-                Next
+                JoinParts()
                 Form = SSDConsole.My.MyProject.Forms.MainForm
                 AddHandler Form.Shown, Sub() shown.Set()
                 Windows.Forms.Application.Run(Form)
@@ -61,24 +76,39 @@ Friend Class MainWindow
     End Sub
 
     ''' <summary>
-    ''' Clicks a menu item whose handler shows a dialog, so without waiting for it.
+    ''' Clicks a menu item or button whose handler shows a dialog, so without waiting for it.
     ''' </summary>
-    Public Sub Click(ByVal item As Windows.Forms.ToolStripItem)
+    Public Sub Click(ByVal item As Object)
         Form.BeginInvoke(New Action(Sub() item.PerformClick()))
     End Sub
 
     ''' <summary>
-    ''' Waits for an open form of the type (and matching the condition) and returns it.
+    ''' The open windows made on the main window's thread (called there).
+    ''' </summary>
+    Private Function Mine() As Windows.Forms.Form()
+        Return Windows.Forms.Application.OpenForms.OfType(Of Windows.Forms.Form)().Where(Function(f) Not f.InvokeRequired).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Waits for a shown window of the type (and matching the condition) and returns it.
     ''' </summary>
     Public Function WaitForForm(Of T As Windows.Forms.Form)(Optional ByVal condition As Func(Of T, Boolean) = Nothing) As T
         Dim found As T = Nothing
         WaitFor(Function()
-                    found = Ui(Function() Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(
+                    found = Ui(Function() Mine().OfType(Of T)().FirstOrDefault(
                                    Function(f) f.Visible AndAlso (condition Is Nothing OrElse condition(f))))
                     Return found IsNot Nothing
                 End Function)
         Return found
     End Function
+
+    ''' <summary>
+    ''' Waits for a message box and presses its button with the text (without its '&amp;').
+    ''' </summary>
+    Public Sub Answer(ByVal button As String)
+        Dim box As Windows.Forms.Form = WaitForForm(Of Windows.Forms.Form)(Function(f) Message(f) IsNot Nothing)
+        Ui(Sub() box.Controls.OfType(Of Windows.Forms.Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick())
+    End Sub
 
     ''' <summary>
     ''' The text of a message box (MsgBox or MessageBox.Show), which Mono's MessageBoxForm keeps in

@@ -5,28 +5,23 @@
 ''' Mono's SerialPort opens a pty only with stubs/Powerbase/ptyshim.c preloaded.
 ''' </summary>
 Partial Public Class PowerbaseTests
-    Implements IDisposable
+    Inherits ConsoleWindow
 
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Private ReadOnly started As New List(Of Process)
     Private ReadOnly heard As New List(Of String)
-    Private ReadOnly main As New MainWindow
     Private unit As Process
-    Private form As MainForm
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        main.Dispose()
+    Public Overrides Sub Dispose()
         For Each p As Process In started
             If Not p.HasExited Then p.Kill()
         Next
-        If Directory.Exists(dir) Then Directory.Delete(dir, True)
+        MyBase.Dispose()
     End Sub
 
     ''' <summary>
     ''' Starts the units and the main window with the port settings a user picks, then connects.
     ''' </summary>
     Private Sub Connect(ByVal settings As Action(Of RegistrySettings), ByVal ParamArray scenario As String())
-        Directory.CreateDirectory(dir)
         Dim root As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until File.Exists(Path.Combine(root, "stubs", "Powerbase", "Powerbase.vbproj"))
             root = Path.GetDirectoryName(root)
@@ -78,14 +73,6 @@ Partial Public Class PowerbaseTests
             Return heard.FindAll(Function(l) l.Contains(text)).Count
         End SyncLock
     End Function
-
-    Private Function Ui(Of T)(ByVal f As Func(Of T)) As T
-        Return main.Ui(f)
-    End Function
-
-    Private Sub Ui(ByVal a As Action)
-        main.Ui(a)
-    End Sub
 
     Private Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 20)
         Dim until As Date = Now.AddSeconds(seconds)
