@@ -27,7 +27,7 @@ Partial Public Class PowerbaseTests
             root = Path.GetDirectoryName(root)
         Loop
         Dim exe As String = Directory.GetFiles(Path.Combine(root, "stubs", "Powerbase", "bin"), "Powerbase.exe", SearchOption.AllDirectories)(0)
-        unit = Start("mono", String.Format("""{0}"" --sf {1}/sf --pl {1}/pl", exe, dir))
+        unit = Launch("mono", String.Format("""{0}"" --sf {1}/sf --pl {1}/pl", exe, dir))
         Do Until File.Exists(Path.Combine(dir, "sf")) AndAlso File.Exists(Path.Combine(dir, "pl"))
             Threading.Thread.Sleep(50)
         Loop
@@ -53,7 +53,7 @@ Partial Public Class PowerbaseTests
         WaitFor(Function() Ui(Function() form.Text).Contains("Connected to PBPro v2.0a"))
     End Sub
 
-    Private Function Start(ByVal file As String, ByVal args As String) As Process
+    Private Function Launch(ByVal file As String, ByVal args As String) As Process
         Dim p As New Process With {.StartInfo = New ProcessStartInfo(file, args) With {
             .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}}
         AddHandler p.OutputDataReceived, Sub(s, e)
