@@ -1,21 +1,45 @@
 ''' <summary>
-''' The main window on its own STA thread, its parts joined as Sub Main joins them, for the tests
-''' that drive its menus and dialogs, and the temporary databases they use. test.sh gives the tests
-''' a registry of their own (MONO_REGISTRY_PATH).
+''' The main window, its parts joined as Sub Main joins them, for the tests that drive its menus
+''' and dialogs, and the temporary databases they use. test.sh gives the tests a registry of their
+''' own (MONO_REGISTRY_PATH).
 ''' </summary>
 Friend Class MainWindow
     Implements IDisposable
 
-    Private uiThread As Threading.Thread
+    ''' <summary>
+    ''' The one STA thread every test's window runs on in turn, as the program has one: under Mono a
+    ''' window thread started after another one ended could hang on the old one's menus.
+    ''' </summary>
+    Private Shared ReadOnly Runs As New Concurrent.BlockingCollection(Of Action)
+    Private Shared ReadOnly Worker As Threading.Thread = RunWindows()
+    Private ReadOnly ended As New Threading.ManualResetEventSlim
     Public Form As MainForm
 
+    Private Shared Function RunWindows() As Threading.Thread
+        Dim t As New Threading.Thread(Sub()
+                                          For Each run As Action In Runs.GetConsumingEnumerable()
+                                              run()
+                                          Next
+                                      End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(Threading.ApartmentState.STA)
+        t.Start()
+        Return t
+    End Function
+
     ''' <summary>
-    ''' Closes every window of its thread, the main window last; Mono keeps the others listed in
-    ''' OpenForms otherwise.
+    ''' Closes and disposes every window of the thread, the main window last, so the next test's
+    ''' default instances are new; Mono keeps closed windows listed in OpenForms.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Form IsNot Nothing AndAlso Not Form.IsDisposed Then Form.BeginInvoke(New Action(Sub() Array.ForEach(Mine().Reverse().ToArray(), Sub(f) f.Close())))
-        If uiThread IsNot Nothing Then uiThread.Join(10000)
+        If Form IsNot Nothing AndAlso Not Form.IsDisposed Then
+            Form.BeginInvoke(New Action(Sub() Array.ForEach(Mine().Where(Function(f) Not f.IsDisposed).Reverse().ToArray(),
+                                                            Sub(f)
+                                                                f.Close()
+                                                                f.Dispose()
+                                                            End Sub)))
+        End If
+        ended.Wait(10000)
     End Sub
 
     ''' <summary>
@@ -52,26 +76,29 @@ Friend Class MainWindow
     ''' </summary>
     Public Sub Start(ByVal settings As Action(Of RegistrySettings))
         Dim shown As New Threading.ManualResetEventSlim
-        uiThread = New Threading.Thread(
+        Runs.Add(
             Sub()
-                MySettings = New RegistrySettings
-                MySettings.Load()
-                With MySettings
-                    .SFPort = ""
-                    .PLPort = "None"
-                    .AutoConnect = False
-                    .DBFile = ""
-                    .LightIF = "None"
-                End With
-                If settings IsNot Nothing Then settings(MySettings)
-                JoinParts()
-                Form = SSDConsole.My.MyProject.Forms.MainForm
-                AddHandler Form.Shown, Sub() shown.Set()
-                Windows.Forms.Application.Run(Form)
+                Try
+                    MySettings = New RegistrySettings
+                    MySettings.Load()
+                    With MySettings
+                        .SFPort = ""
+                        .PLPort = "None"
+                        .AutoConnect = False
+                        .DBFile = ""
+                        .LightIF = "None"
+                    End With
+                    If settings IsNot Nothing Then settings(MySettings)
+                    JoinParts()
+                    Form = SSDConsole.My.MyProject.Forms.MainForm
+                    AddHandler Form.Shown, Sub() shown.Set()
+                    Windows.Forms.Application.Run(Form)
+                Catch ex As Exception
+                    Console.WriteLine(ex)
+                Finally
+                    ended.Set()
+                End Try
             End Sub)
-        uiThread.IsBackground = True
-        uiThread.SetApartmentState(Threading.ApartmentState.STA)
-        uiThread.Start()
         Assert.True(shown.Wait(60000), "the main window did not open")
     End Sub
 
