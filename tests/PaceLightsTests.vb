@@ -10,7 +10,7 @@ Partial Public Class PowerbaseTests
     Public Sub ExitClosesTheMainWindowAndTheUnits()
         Connect(Nothing, "car 1 lap 1000 throttle 40")
         Assert.True(MainPB.IsOpen)
-        form.BeginInvoke(New Action(Sub() form.ExitMenuItem.PerformClick()))
+        main.Click(form.ExitMenuItem)
         ' the window closes and its close shuts the port
         WaitFor(Function() form.IsDisposed)
         Assert.False(MainPB.IsOpen)
@@ -20,7 +20,7 @@ Partial Public Class PowerbaseTests
     Public Sub ARecordedPaceLapHoldsTheReportedThrottleAndTheEditorSavesCopiesAndDeletesIt()
         Assert.True(MainModule.TestDB(db))
         Connect(Sub(s) s.DBFile = db, "car 4 lap 1500 throttle 33")
-        form.BeginInvoke(New Action(Sub() form.RecordCarMenuItem.PerformClick()))
+        main.Click(form.RecordCarMenuItem)
         WaitFor(Function() Ui(Function() SSDConsole.My.MyProject.Forms.PaceCarRecord.Visible))
         ' the dialogs are closed whatever happens, or the modal one keeps this window's thread
         Try
@@ -114,11 +114,11 @@ Partial Public Class PowerbaseTests
                MySettings.PLType = 2
            End Sub)
         ' the failed open shows a message box; the pit lane unit must stay closed
-        form.BeginInvoke(New Action(Sub() form.ConnectMenuItem.PerformClick()))
+        main.Click(form.ConnectMenuItem)
         main.Answer("OK")
         Assert.False(Ui(Function() MainPB.IsOpen OrElse PLPB.IsOpen))
         Ui(Sub() MySettings.SFPort = good)
-        form.BeginInvoke(New Action(Sub() form.ConnectMenuItem.PerformClick()))
+        main.Click(form.ConnectMenuItem)
         WaitFor(Function() Ui(Function() MainPB.IsOpen AndAlso PLPB.IsOpen))
     End Sub
 

@@ -7,14 +7,11 @@
 Partial Public Class PowerbaseTests
     Inherits ConsoleWindow
 
-    Private ReadOnly started As New List(Of Process)
     Private ReadOnly heard As New List(Of String)
     Private unit As Process
 
     Public Overrides Sub Dispose()
-        For Each p As Process In started
-            If Not p.HasExited Then p.Kill()
-        Next
+        If unit IsNot Nothing AndAlso Not unit.HasExited Then unit.Kill()
         MyBase.Dispose()
     End Sub
 
@@ -49,7 +46,7 @@ Partial Public Class PowerbaseTests
                    End Sub)
         form = main.Form
         ' A port that does not open (no pty shim preloaded) shows a message box and times out here.
-        form.BeginInvoke(New Action(Sub() form.ConnectMenuItem.PerformClick()))
+        main.Click(form.ConnectMenuItem)
         WaitFor(Function() Ui(Function() form.Text).Contains("Connected to PBPro v2.0a"))
     End Sub
 
@@ -61,7 +58,6 @@ Partial Public Class PowerbaseTests
                                          End Sub
         p.Start()
         p.BeginOutputReadLine()
-        started.Add(p)
         Return p
     End Function
 
