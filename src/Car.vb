@@ -454,6 +454,8 @@ Public Class Car
             ElseIf MySettings.FuelLoadEnabled And MySettings.FuelModel = 1 Then
                 ' With no stored profile under fuel model 1, a default ramp rises about 5.25 per
                 ' entry to 63 at entry 12, then holds.
+                tRowID = -1
+                ProfileUsed = True
                 ThrottleProfile(1) = 5
                 ThrottleProfile(2) = 10
                 ThrottleProfile(3) = 16
@@ -1085,46 +1087,50 @@ Public Class Car
         MainPB.SetPaceCar(Me, PCThrottle.Value(3, 0) + PCThrottleVariance, PCThrottle.Modifiers(3, 0))
 
         'Work out the throttle position every 0.1 seconds
-        Do Until LapThrottlePos < 0 OrElse _
-            LapThrottlePos >= PCThrottle.Count(3) - 1 OrElse _
-            Race(Me) = False
+        ' Finally releases the timer resolution also when the next lap's RunPaceCar aborts this.
+        Try
+            Do Until LapThrottlePos < 0 OrElse _
+                LapThrottlePos >= PCThrottle.Count(3) - 1 OrElse _
+                Race(Me) = False
 
-            'Pause if the track is stopped
-            If Race.TrackCall Then
-                trackstop = timeGetTime
-                ' The car is held at zero throttle during a track call, and the current step is
-                ' reapplied on restart.
-                MainPB.SetPaceCar(Me, 0, PCThrottle.Modifiers(3, LapThrottlePos))
-                Do Until Race.TrackCall = False
-                    Thread.Sleep(100)
-                Loop
-                trackrestart = timeGetTime
-                ' The pause is added to trackdelay so every later step shifts back, instead of the
-                ' loop racing through the steps that fell due while stopped.
-                trackdelay = trackdelay + (trackrestart - trackstop)
-                MainPB.SetPaceCar(Me, PCThrottle.Value(3, LapThrottlePos) + PCThrottleVariance, PCThrottle.Modifiers(3, LapThrottlePos))
-            Else
-                'Work out how long until the next event
-                timerdelay = ((LapThrottlePos + 1) * 100) - (timeGetTime - lastpitevent) + trackdelay
-
-                'Wait until the next event
-                If timerdelay > 0 Then Thread.Sleep(timerdelay)
-
-                'Work out the next throttle position
-                LapThrottlePos = LapThrottlePos + 1
-
-                ' Only changes are sent, so an unchanged value and modifier leave the previous
-                ' command in force.
-                If PCThrottle.Value(3, LapThrottlePos) <> PCThrottle.Value(3, LapThrottlePos - 1) OrElse _
-                PCThrottle.Modifiers(3, LapThrottlePos) <> PCThrottle.Modifiers(3, LapThrottlePos - 1) Then
+                'Pause if the track is stopped
+                If Race.TrackCall Then
+                    trackstop = timeGetTime
+                    ' The car is held at zero throttle during a track call, and the current step is
+                    ' reapplied on restart.
+                    MainPB.SetPaceCar(Me, 0, PCThrottle.Modifiers(3, LapThrottlePos))
+                    Do Until Race.TrackCall = False
+                        Thread.Sleep(100)
+                    Loop
+                    trackrestart = timeGetTime
+                    ' The pause is added to trackdelay so every later step shifts back, instead of the
+                    ' loop racing through the steps that fell due while stopped.
+                    trackdelay = trackdelay + (trackrestart - trackstop)
                     MainPB.SetPaceCar(Me, PCThrottle.Value(3, LapThrottlePos) + PCThrottleVariance, PCThrottle.Modifiers(3, LapThrottlePos))
+                Else
+                    'Work out how long until the next event
+                    timerdelay = ((LapThrottlePos + 1) * 100) - (timeGetTime - lastpitevent) + trackdelay
+
+                    'Wait until the next event
+                    If timerdelay > 0 Then Thread.Sleep(timerdelay)
+
+                    'Work out the next throttle position
+                    LapThrottlePos = LapThrottlePos + 1
+
+                    ' Only changes are sent, so an unchanged value and modifier leave the previous
+                    ' command in force.
+                    If PCThrottle.Value(3, LapThrottlePos) <> PCThrottle.Value(3, LapThrottlePos - 1) OrElse _
+                    PCThrottle.Modifiers(3, LapThrottlePos) <> PCThrottle.Modifiers(3, LapThrottlePos - 1) Then
+                        MainPB.SetPaceCar(Me, PCThrottle.Value(3, LapThrottlePos) + PCThrottleVariance, PCThrottle.Modifiers(3, LapThrottlePos))
+                    End If
                 End If
-            End If
 
 
-        Loop
+            Loop
 
-        timeEndPeriod(1)
+        Finally
+            timeEndPeriod(1)
+        End Try
 
         MainPB.TraceFileComment("End pace car throttle: ID=" & ID & " at " & Now.ToString("hh:mm:ss.fff"))
 

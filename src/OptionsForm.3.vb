@@ -332,7 +332,7 @@ Partial Public Class OptionsForm
             PitlaneExitSF.Checked = False
             PitlaneExitSF.Enabled = False
         Else
-            PitlaneExitSF.Enabled = True
+            PitlaneExitSF.Enabled = Not (PLType2.Checked And Not PLPort.Text = "None")
         End If
     End Sub
 #End Region

@@ -9,10 +9,10 @@ Imports Microsoft.VisualBasic
 Public Class PIO
     Declare Sub PortOut Lib "IO.DLL" Alias "PortOut" (ByVal Port As Integer, ByVal Data As Byte)
     Declare Sub PortWordOut Lib "IO.DLL" Alias "PortWordOut" (ByVal Port As Integer, ByVal Data As Integer)
-    Declare Sub PortDWordOut Lib "IO.DLL" Alias "PortDWordOut" (ByVal Port As Integer, ByVal Data As Long)
+    Declare Sub PortDWordOut Lib "IO.DLL" Alias "PortDWordOut" (ByVal Port As Integer, ByVal Data As Integer)
     Declare Function PortIn Lib "IO.DLL" Alias "PortIn" (ByVal Port As Integer) As Byte
     Declare Function PortWordIn Lib "IO.DLL" Alias "PortWordIn" (ByVal Port As Integer) As Integer
-    Declare Function PortDWordIn Lib "IO.DLL" Alias "PortDWordIn" (ByVal Port As Integer) As Long
+    Declare Function PortDWordIn Lib "IO.DLL" Alias "PortDWordIn" (ByVal Port As Integer) As Integer
     ''' <summary>
     ''' Bit selects one bit of the byte at the given port.
     ''' </summary>

@@ -155,9 +155,12 @@ Public Class PaceCarEdit
 
         ' curveIndex receives the index of the nearest point within its curve, which is the sample
         ' index.
-        ThrottleChart.GraphPane.FindNearestObject(mousePt, CreateGraphics(), dataObj, curveIndex)
+        Using g As Graphics = CreateGraphics()
+            ThrottleChart.GraphPane.FindNearestObject(mousePt, g, dataObj, curveIndex)
+        End Using
         If Not dataObj Is Nothing Then
-            If dataObj.GetType Is GetType(ZedGraph.LineItem) AndAlso curveIndex >= 0 Then
+            ' Only the user curve's points have no tag; a lap curve's index is not a user sample.
+            If dataObj.GetType Is GetType(ZedGraph.LineItem) AndAlso curveIndex >= 0 AndAlso Len(CType(dataObj, ZedGraph.LineItem).Points(curveIndex).Tag) = 0 Then
                 clickItem = curveIndex
                 ' The default ZedGraph menu is replaced only when a point is under the mouse.
                 ' Elsewhere it is left as is, and clickItem -1 makes ToggleLaneChange do nothing.
@@ -338,7 +341,9 @@ Public Class PaceCarEdit
 
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.None Then
-            ThrottleChart.GraphPane.FindNearestObject(e.Location, CreateGraphics(), dataObj, curveIndex)
+            Using g As Graphics = CreateGraphics()
+                ThrottleChart.GraphPane.FindNearestObject(e.Location, g, dataObj, curveIndex)
+            End Using
 
             If Not dataObj Is Nothing Then
                 If dataObj.GetType Is GetType(ZedGraph.LineObj) Then
@@ -365,7 +370,9 @@ Public Class PaceCarEdit
         Dim dataObj As Object = Nothing
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            ThrottleChart.GraphPane.FindNearestObject(e.Location, CreateGraphics(), dataObj, curveIndex)
+            Using g As Graphics = CreateGraphics()
+                ThrottleChart.GraphPane.FindNearestObject(e.Location, g, dataObj, curveIndex)
+            End Using
 
             If Not dataObj Is Nothing Then
                 If dataObj.GetType Is GetType(ZedGraph.LineObj) Then
@@ -456,7 +463,7 @@ Public Class PaceCarEdit
                 ' One sample per tenth of a second plus one for time zero, e.g. 5 s gives 51
                 ' samples from 0.0 to 5.0.
                 PaceCar.PCThrottle.Count(3) = (CreatePaceCarThrottle.Duration.Value * 10) + 1
-                For i As Integer = 0 To PaceCar.PCThrottle.Count(3)
+                For i As Integer = 0 To PaceCar.PCThrottle.Count(3) - 1
                     PaceCar.PCThrottle.Value(3, i) = CreatePaceCarThrottle.ThrottleValue.Value
                 Next
                 PaceCar.PCThrottle.Save(True)

@@ -670,6 +670,9 @@ Public Class Powerbase
     Public Sub Close()
         ' close serial device
 
+        ' A shadow RAM request still unanswered stops with the port; Open asks again.
+        p_eepromrequester.Stop()
+
         ' close port first, should stop readInput and writeInput threads
         If IsOpen Then
             ' Closing the port ends both thread loops on their next IsOpen check.
@@ -932,20 +935,22 @@ Public Class Powerbase
 
                             Case PBType.PitEntry, PBType.PitEntryExit
 
-                                ' check each car
-                                For rec = 0 To 5
-                                    ' output pit class call, if the class is available
-                                    distance = BitConverter.ToInt32(data(rec), 1)
-                                    ' On pit units any positive distance in a car record counts as
-                                    ' a pit pulse for that car.
-                                    If distance > 0 Then
-                                        ' pit class pulse
-                                        ' send pit control event
-                                        pitinfo = New PitData(Cars(rec + 1), True)
-                                        Race.PitDataQueue.Produce(pitinfo)
-                                        RaiseEvent PitDataReceived()
-                                    End If
-                                Next
+                                ' check each car, in a frame that holds the car records
+                                If status = &H2 Then
+                                    For rec = 0 To 5
+                                        ' output pit class call, if the class is available
+                                        distance = BitConverter.ToInt32(data(rec), 1)
+                                        ' On pit units any positive distance in a car record counts as
+                                        ' a pit pulse for that car.
+                                        If distance > 0 Then
+                                            ' pit class pulse
+                                            ' send pit control event
+                                            pitinfo = New PitData(Cars(rec + 1), True)
+                                            Race.PitDataQueue.Produce(pitinfo)
+                                            RaiseEvent PitDataReceived()
+                                        End If
+                                    Next
+                                End If
                         End Select
 
                     Else
@@ -1100,7 +1105,7 @@ Public Class Powerbase
         End Try
 
         ret = (Read)
-        If Trace = True Then
+        If Trace = True AndAlso ret > 0 Then
             For index = 0 To ret - 2
                 TraceReadStr &= buf(index).ToString("X2") & " "
             Next index
@@ -1147,9 +1152,12 @@ Public Class Powerbase
     Public Sub CloseTraceFile()
         ' close trace file 
         If Not TraceFile Is Nothing Then
+            ' Under the trace lock, so no thread is writing; the writers look at Trace again in it.
+            Threading.Monitor.Enter(TraceFileLock)
+            Trace = False
             TraceFile.Close()
             TraceFile.Dispose()
-            Trace = False
+            Threading.Monitor.Exit(TraceFileLock)
         End If
     End Sub
 
@@ -1159,7 +1167,7 @@ Public Class Powerbase
             ' The shared lock stops lines from the read and write threads of every instance from
             ' interleaving.
             Threading.Monitor.Enter(TraceFileLock)
-            If Not Threading.Thread.CurrentThread.Name Is Nothing Then
+            If Trace AndAlso Not Threading.Thread.CurrentThread.Name Is Nothing Then
                 Select Case Threading.Thread.CurrentThread.Name
                     Case "SF.Read"
                         TraceFile.Write("SF->>: " & TraceReadStr)
@@ -1176,7 +1184,7 @@ Public Class Powerbase
 
                 End Select
             End If
-            TraceFile.Write(ControlChars.CrLf)
+            If Trace Then TraceFile.Write(ControlChars.CrLf)
             Threading.Monitor.Pulse(TraceFileLock)
             Threading.Monitor.Exit(TraceFileLock)
         End If
@@ -1195,8 +1203,10 @@ Public Class Powerbase
                 End If
             Else
                 Threading.Monitor.Enter(TraceFileLock)
-                TraceFile.Write(comment)
-                TraceFile.Write(ControlChars.CrLf)
+                If Trace Then
+                    TraceFile.Write(comment)
+                    TraceFile.Write(ControlChars.CrLf)
+                End If
                 Threading.Monitor.Pulse(TraceFileLock)
                 Threading.Monitor.Exit(TraceFileLock)
             End If

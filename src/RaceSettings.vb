@@ -96,8 +96,8 @@ Public Class RaceSettings
         End Try
 
         ' If the database did not open, every list stays empty and every lane reads -1. OK is then
-        ' enabled once a race type is chosen, and it saves -1 for every driver, car, throttle and
-        ' the track, replacing the stored IDs.
+        ' enabled once a race type is chosen, and it keeps the stored driver, car, throttle and
+        ' track IDs.
         If (conn.State = ConnectionState.Open) Then
             ' One shared blank item with ID -1 heads each driver, car and throttle list so a lane
             ' can be left empty. The track list gets none.
@@ -609,25 +609,27 @@ Public Class RaceSettings
     ''' are already changed, ChangesMade is not set, and the form stays open.
     ''' </summary>
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click
-        MySettings.Driver1 = GetListID(Driver1List)
-        MySettings.Driver2 = GetListID(Driver2List)
-        MySettings.Driver3 = GetListID(Driver3List)
-        MySettings.Driver4 = GetListID(Driver4List)
-        MySettings.Driver5 = GetListID(Driver5List)
-        MySettings.Driver6 = GetListID(Driver6List)
-        MySettings.Car1 = GetListID(Car1List)
-        MySettings.Car2 = GetListID(Car2List)
-        MySettings.Car3 = GetListID(Car3List)
-        MySettings.Car4 = GetListID(Car4List)
-        MySettings.Car5 = GetListID(Car5List)
-        MySettings.Car6 = GetListID(Car6List)
-        MySettings.Throttle1 = GetListID(Throttle1List)
-        MySettings.Throttle2 = GetListID(Throttle2List)
-        MySettings.Throttle3 = GetListID(Throttle3List)
-        MySettings.Throttle4 = GetListID(Throttle4List)
-        MySettings.Throttle5 = GetListID(Throttle5List)
-        MySettings.Throttle6 = GetListID(Throttle6List)
-        MySettings.Track = GetListID(TrackList)
+        If (conn.State = ConnectionState.Open) Then
+            MySettings.Driver1 = GetListID(Driver1List)
+            MySettings.Driver2 = GetListID(Driver2List)
+            MySettings.Driver3 = GetListID(Driver3List)
+            MySettings.Driver4 = GetListID(Driver4List)
+            MySettings.Driver5 = GetListID(Driver5List)
+            MySettings.Driver6 = GetListID(Driver6List)
+            MySettings.Car1 = GetListID(Car1List)
+            MySettings.Car2 = GetListID(Car2List)
+            MySettings.Car3 = GetListID(Car3List)
+            MySettings.Car4 = GetListID(Car4List)
+            MySettings.Car5 = GetListID(Car5List)
+            MySettings.Car6 = GetListID(Car6List)
+            MySettings.Throttle1 = GetListID(Throttle1List)
+            MySettings.Throttle2 = GetListID(Throttle2List)
+            MySettings.Throttle3 = GetListID(Throttle3List)
+            MySettings.Throttle4 = GetListID(Throttle4List)
+            MySettings.Throttle5 = GetListID(Throttle5List)
+            MySettings.Throttle6 = GetListID(Throttle6List)
+            MySettings.Track = GetListID(TrackList)
+        End If
         ' Decimal values from the up-down boxes convert implicitly to the settings' types.
         MySettings.QualifyTime = QualifyTime.Value
         MySettings.RaceLimit = RaceLimit.Value

@@ -103,7 +103,7 @@ Public Class RegistrySettings
         ' The key must exist before the reads below. Registry.GetValue returns Nothing, not the
         ' given default, when the key itself is missing. Nothing then converts to 0, False or
         ' Nothing, so Track would read 0 instead of -1 on a first run.
-        My.Computer.Registry.CurrentUser.CreateSubKey("Software\SSD Console")
+        My.Computer.Registry.CurrentUser.CreateSubKey("Software\SSD Console").Close()
         ' An empty string is the default when no port has been saved. It is also what Save writes
         ' back for an unset port.
         SFPort = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "SFPort", "")
@@ -218,7 +218,7 @@ Public Class RegistrySettings
     Public Sub Save()
         ' The relative path here and the full HKEY_CURRENT_USER path in each call below must name
         ' the same key.
-        My.Computer.Registry.CurrentUser.CreateSubKey("Software\SSD Console")
+        My.Computer.Registry.CurrentUser.CreateSubKey("Software\SSD Console").Close()
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\SSD Console", "SFPort", SFPort)
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\SSD Console", "PLPort", PLPort)
         ' Booleans are written as text ("True"/"False"), because SetValue stores only Int32 as a

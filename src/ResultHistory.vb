@@ -344,7 +344,7 @@ Partial Public Class ResultHistory
 
                     ' This needs a selected row whenever a row is ticked. The selected result is
                     ' drawn thicker.
-                    If ResultGrid.SelectedRows(0).Tag = ResultGrid.Rows(row).Tag Then
+                    If ResultGrid.SelectedRows.Count > 0 AndAlso ResultGrid.SelectedRows(0).Tag = ResultGrid.Rows(row).Tag Then
                         myCurve.Line.Width = 3
                     Else
                         myCurve.Line.Width = 1
@@ -755,7 +755,7 @@ Partial Public Class ResultHistory
                     myCurve = Graph4.GraphPane.AddCurve(ResultGrid.Rows(row).Cells(1).Value, list, curveColor, SymbolType.Square)
                     myCurve.Symbol.Fill = New Fill(curveColor, Color.White, 45.0F)
 
-                    If ResultGrid.SelectedRows(0).Tag = ResultGrid.Rows(row).Tag Then
+                    If ResultGrid.SelectedRows.Count > 0 AndAlso ResultGrid.SelectedRows(0).Tag = ResultGrid.Rows(row).Tag Then
                         myCurve.Line.Width = 3
                     Else
                         myCurve.Line.Width = 1
@@ -772,7 +772,7 @@ Partial Public Class ResultHistory
                     myCurve2.IsY2Axis = True
                     myCurve2.Line.Style = Drawing2D.DashStyle.Dot
 
-                    If ResultGrid.SelectedRows(0).Tag = ResultGrid.Rows(row).Tag Then
+                    If ResultGrid.SelectedRows.Count > 0 AndAlso ResultGrid.SelectedRows(0).Tag = ResultGrid.Rows(row).Tag Then
                         myCurve2.Line.Width = 3
                     Else
                         myCurve2.Line.Width = 1

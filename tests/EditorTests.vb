@@ -1,6 +1,7 @@
 ''' <summary>
-''' The database editor and Race settings, opened from the main window's menus as a user opens
-''' them, on a temporary database; what they write is read back with sqlite3 and from the cars.
+''' The database editor, Race settings and the pace throttle editor, opened from the main window's
+''' menus as a user opens them, on a temporary database; what they write is read back with sqlite3
+''' and from the cars.
 ''' </summary>
 Public Class EditorTests
     Inherits ConsoleWindow
@@ -101,7 +102,11 @@ Public Class EditorTests
     Public Sub RaceSettingsPutsEachLanesChoiceOnTheCarsAndADriverOrCarInOneLaneOnly()
         Sql("INSERT INTO TRACK(NAME) VALUES('Home'); INSERT INTO DRIVER(NAME) VALUES('Ann'), ('Bob');" &
             "INSERT INTO CAR(DESCRIPTION, COLOUR) VALUES('Red', " & Drawing.Color.Red.ToArgb & "), ('Blue', " & Drawing.Color.Blue.ToArgb & ");")
-        Start()
+        ' the throttle fuel model: a lane with no throttle gets the default ramp
+        Start(Sub(s)
+                  s.FuelLoadEnabled = True
+                  s.FuelModel = 1
+              End Sub)
         Sql("INSERT INTO Throttle(Name, " & String.Join(", ", Enumerable.Range(1, 16).Select(Function(i) "Val" & i)) & ") VALUES('Soft', " &
             String.Join(", ", Enumerable.Range(1, 16).Select(Function(i) 2 * i)) & ");")
         ' Race settings is enabled by a connection; the menu handler is the program's own
@@ -127,6 +132,40 @@ Public Class EditorTests
         Assert.Equal({"Car 1", "Bob"}, Ui(Function() New String() {Cars(1).Driver, Cars(2).Driver}))
         Assert.Equal({Drawing.Color.Blue.ToArgb, Drawing.Color.Red.ToArgb}, Ui(Function() New Integer() {Cars(2).Colour.ToArgb, Cars(3).Colour.ToArgb}))
         Assert.Equal(Enumerable.Range(1, 16).Select(Function(i) 2 * i).ToArray(), Ui(Function() Cars(2).ThrottleProfile.Skip(1).ToArray()))
+        Assert.Equal({"True", "-1", "63"}, Ui(Function() New String() {Cars(3).ProfileUsed, Cars(3).tRowID, Cars(3).ThrottleProfile(12)}))
+    End Sub
+
+    <Fact>
+    Public Sub ThePaceEditorTogglesLaneChangeOnlyOnTheUserCurve()
+        Assert.True(MainModule.TestDB(db))
+        Start()
+        ' a stored throttle whose recorded lap (2 s) is longer than its user lap (1 s)
+        Dim t As New PaceCarThrottle
+        t.Reset()
+        t.Description = "Short"
+        t.Count(1) = 21 : t.Count(3) = 11
+        For i As Integer = 0 To 20 : t.Value(1, i) = 40 : t.Value(3, i) = 10 : Next
+        t.Save(True)
+        Ui(Sub() form.EditPaceThrottleMenuItem.Enabled = True)
+        main.Click(form.EditPaceThrottleMenuItem)
+        Dim ed As PaceCarEdit = main.WaitForForm(Of PaceCarEdit)()
+        ' a right-click just above a curve's point (the chart's context menu): the item it puts first
+        Dim builder As Reflection.MethodInfo = GetType(PaceCarEdit).GetMethod("ContextMenuBuilderEventHandler", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim rightClick As Func(Of String, Integer, String) =
+            Function(curve, i) Ui(Function()
+                                      Dim pane As ZedGraph.GraphPane = ed.ThrottleChart.GraphPane
+                                      Dim p As ZedGraph.PointPair = pane.CurveList(curve).Points(i)
+                                      Dim menu As New Windows.Forms.ContextMenuStrip
+                                      menu.Items.Add("Zoom")
+                                      builder.Invoke(ed, New Object() {ed.ThrottleChart, menu, Drawing.Point.Round(pane.GeneralTransform(p.X, p.Y, ZedGraph.CoordType.AxisXYScale)) - New Drawing.Size(0, 3),
+                                                                       ZedGraph.ZedGraphControl.ContextMenuObjectState.Background})
+                                      If menu.Items(0).Text = "Lane Change" Then menu.Items(0).PerformClick()
+                                      Return menu.Items(0).Text
+                                  End Function)
+        Ui(Sub() ed.SelectPaceCar(1, t.dRowID))
+        Assert.Equal("Lane Change", rightClick("User Defined", 5))
+        Assert.Equal("Zoom", rightClick("Lap 1", 15))
+        Assert.Equal({1, 0}, Ui(Function() New Integer() {Cars(1).PCThrottle.Modifiers(3, 5), Cars(1).PCThrottle.Modifiers(3, 15)}))
     End Sub
 
 End Class

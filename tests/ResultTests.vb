@@ -95,6 +95,12 @@ Public Class ResultTests
                                      End Function)
         Assert.Equal(4.8, lowHigh(0), 6)
         Assert.Equal(5.0, lowHigh(1), 6)
+        ' with no row selected (ctrl-click) the ticked rows are still drawn, point labels on
+        Ui(Sub()
+               h.ResultGrid.ClearSelection()
+               h.PointLabels.Checked = Not h.PointLabels.Checked
+           End Sub)
+        Assert.Equal(2, Ui(Function() h.Graph1.GraphPane.CurveList.OfType(Of ZedGraph.LineItem)().Count()))
     End Sub
 
 End Class

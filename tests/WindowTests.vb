@@ -32,6 +32,30 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub AUsersCloseHidesTheFloatingWindowsButShutdownClosesThem()
+        main.Start(Nothing)
+        Dim f As MainForm = main.Form
+        main.Ui(Sub()
+                    f.ThrottlesMenuItem.PerformClick()
+                    f.ResultsMenuItem.PerformClick()
+                    f.LightsMenuItem.PerformClick()
+                End Sub)
+        Dim closing As Reflection.MethodInfo = GetType(Windows.Forms.Form).GetMethod("OnFormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim close As Func(Of Windows.Forms.Form, Windows.Forms.CloseReason, Boolean) =
+            Function(w, reason) main.Ui(Function()
+                                            Dim e As New Windows.Forms.FormClosingEventArgs(reason, False)
+                                            closing.Invoke(w, New Object() {e})
+                                            Return e.Cancel
+                                        End Function)
+        For Each w As Windows.Forms.Form In {main.WaitForForm(Of Throttles)(), main.WaitForForm(Of Results)(), main.WaitForForm(Of Lights)()}
+            Assert.False(close(w, Windows.Forms.CloseReason.WindowsShutDown), w.Name)
+            Assert.False(close(w, Windows.Forms.CloseReason.ApplicationExitCall), w.Name)
+            Assert.True(close(w, Windows.Forms.CloseReason.UserClosing), w.Name)
+        Next
+        Assert.False(main.Ui(Function() f.ThrottlesMenuItem.Checked OrElse f.ResultsMenuItem.Checked OrElse f.LightsMenuItem.Checked))
+    End Sub
+
+    <Fact>
     Public Sub DisplayPreferencesSetTheColoursAndNameOrPicture()
         main.Start(Sub(s)
                        s.BlackBackground = True

@@ -252,6 +252,8 @@ Module Powerbase
                     f(0) = &HA2 : f(1) = 1 : f(2) = 2
                     BitConverter.GetBytes(CInt(now)).CopyTo(f, 5 + (id - 1) * 6 + 1)
                     pl.AddRange(f)
+                    ' then a frame without car records: A2 01 01, race mode, jumper mask, rank
+                    pl.AddRange(New Byte() {&HA2, 1, 1, Mode, 0, 0})
                 End If
                 Say("PL -> car " & id & If(PitPro, " (Pit-Pro byte)", " (pit unit record)"))
             Next

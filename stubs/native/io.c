@@ -26,10 +26,10 @@ static void show(void)
 
 void PortOut(int32_t Port, uint8_t Data) { *at(Port) = Data; show(); }
 void PortWordOut(int32_t Port, int32_t Data) { uint16_t d = Data; memcpy(at(Port), &d, 2); show(); }
-void PortDWordOut(int32_t Port, int64_t Data) { uint32_t d = Data; memcpy(at(Port), &d, 4); show(); }
+void PortDWordOut(int32_t Port, int32_t Data) { uint32_t d = Data; memcpy(at(Port), &d, 4); show(); }
 uint8_t PortIn(int32_t Port) { return *at(Port); }
 int32_t PortWordIn(int32_t Port) { uint16_t d; memcpy(&d, at(Port), 2); return d; }
-int64_t PortDWordIn(int32_t Port) { uint32_t d; memcpy(&d, at(Port), 4); return d; }
+int32_t PortDWordIn(int32_t Port) { uint32_t d; memcpy(&d, at(Port), 4); return d; }
 
 void SetPortBit(int32_t Port, uint8_t Bit) { *at(Port) |= 1 << Bit; show(); }
 void ClrPortBit(int32_t Port, uint8_t Bit) { *at(Port) &= ~(1 << Bit); show(); }
