@@ -108,7 +108,7 @@ Public Class RaceControl
                     If Race.RaceType = RaceTypes.TypeGRP Then
                         ' In a group race a car is out once it has run RaceDuration laps. A car
                         ' with empty fuel is out in every running mode.
-                        If c.LapCount >= RaceDuration Then
+                        If c.LapCount = RaceDuration Then
                             Return False
                         End If
                     End If
