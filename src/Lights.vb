@@ -377,8 +377,8 @@ Public Class Lights
    End Sub
 
     ''' <summary>
-    ''' A user's close hides the form, not disposed, so the same instance is reused. Unchecking the menu item
-    ''' lets auto-show resume.
+    ''' A user's close hides the form, not disposed, so the same instance is reused. Unchecking the
+    ''' menu item lets auto-show resume.
     ''' </summary>
     Private Sub Lights_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If e.CloseReason <> CloseReason.UserClosing Then Exit Sub

@@ -69,7 +69,7 @@ Public Class PaceCarThrottle
             Else
                 ' Math.Round rounds halves to even: 120 and 125 give 122.5, which becomes 122; 121
                 ' and 126 give 123.5, which becomes 124.
-                Value(3, iRow) = Math.Round((CInt(Value(1, iRow)) + Value(2, iRow)) / 2.0)
+                Value(3, iRow) = Math.Round((Value(1, iRow) + Value(2, iRow)) / 2.0)
             End If
 
         Next

@@ -3,8 +3,8 @@ Imports SoftwareFX.ChartFX.Lite
 Public Class Results
 
     ''' <summary>
-    ''' A user's close only hides the form and cancels the close, so the same instance and its charts are
-    ''' reused. The menu tick is cleared to match.
+    ''' A user's close only hides the form and cancels the close, so the same instance and its charts
+    ''' are reused. The menu tick is cleared to match.
     ''' </summary>
     Private Sub Results_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If e.CloseReason <> CloseReason.UserClosing Then Exit Sub

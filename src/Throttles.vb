@@ -1,7 +1,8 @@
 Public Class Throttles
     ''' <summary>
-    ''' A user's close is cancelled so the same instance is only hidden and can be shown again with its
-    ''' state intact; the menu tick is cleared so it matches. Application exit and shutdown close it.
+    ''' A user's close is cancelled so the same instance is only hidden and can be shown again with
+    ''' its state intact; the menu tick is cleared so it matches. Application exit and shutdown close
+    ''' it.
     ''' </summary>
     Private Sub Throttles_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If e.CloseReason <> CloseReason.UserClosing Then Exit Sub

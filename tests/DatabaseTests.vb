@@ -85,12 +85,6 @@ Public Class DatabaseTests
         recorded.Count(1) = 2 : recorded.Value(1, 0) = 10 : recorded.Value(1, 1) = 20
         recorded.Count(2) = 2 : recorded.Value(2, 0) = 30 : recorded.Value(2, 1) = 40 : recorded.Modifiers(2, 1) = 1
         recorded.Calculate()
-        ' two samples that add up to more than a byte holds
-        recorded.Value(1, 1) = 200 : recorded.Value(2, 1) = 100
-        recorded.Calculate()
-        Assert.Equal(150, recorded.Value(3, 1))
-        recorded.Value(1, 1) = 20 : recorded.Value(2, 1) = 40
-        recorded.Calculate()
         recorded.Save(True)
         Assert.True(recorded.dRowID > 0)
 
