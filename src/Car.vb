@@ -141,9 +141,9 @@ Public Class Car
                 ' UpdateThrottle, model 1 through the stored profile if one was loaded.
                 If MySettings.FuelLoadEnabled Then
                     Select Case MySettings.FuelModel
-                        Case 0
+                        Case Powerbase.FuelModelPower
                             MainPB.UpdateThrottle(Me)
-                        Case 1
+                        Case Powerbase.FuelModelThrottle
                             If ProfileUsed Then
                                 MainPB.UpdateThrottleProfile(Me)
                             End If
@@ -451,7 +451,7 @@ Public Class Car
                         ThrottleProfile(vcount) = 15
                     End If
                 Next
-            ElseIf MySettings.FuelLoadEnabled And MySettings.FuelModel = 1 Then
+            ElseIf MySettings.FuelLoadEnabled And MySettings.FuelModel = Powerbase.FuelModelThrottle Then
                 ' With no stored profile under fuel model 1, a default ramp rises about 5.25 per
                 ' entry to 63 at entry 12, then holds.
                 tRowID = -1
@@ -959,11 +959,11 @@ Public Class Car
                 ' DisableOnEmpty: 0 leaves the car running, 1 reapplies the throttle setting, 2
                 ' disables the car.
                 Select Case MySettings.DisableOnEmpty
-                    Case 0
+                    Case Powerbase.FuelEmptyIgnore
                         'None
-                    Case 1
+                    Case Powerbase.FuelEmptySlow
                         MainPB.UpdateThrottle(Me)
-                    Case 2
+                    Case Powerbase.FuelEmptyDisable
                         MainPB.DisableCar(Me)
                 End Select
             End If

@@ -391,8 +391,8 @@ Public Class Powerbase
             ' 50% profile = 75% profile  75% power
             ' 75% profile = 100% profile 100% power
             ' 
-            If c.Pitlane OrElse (c.FuelEmpty And MySettings.DisableOnEmpty = 1) Then
-                ' Pit lane, or an empty tank with DisableOnEmpty 1 (the FuelEmptySlow value), uses
+            If c.Pitlane OrElse (c.FuelEmpty And MySettings.DisableOnEmpty = FuelEmptySlow) Then
+                ' Pit lane, or an empty tank with DisableOnEmpty FuelEmptySlow, uses
                 ' the FuelPitlane profile.
                 p = MySettings.FuelPitlane
                 CalculateProfile(c.ThrottleProfile, TempProfile, p)
@@ -500,7 +500,7 @@ Public Class Powerbase
             ' send power settings 0 to 3
             If MySettings.FuelModel = SSDConsole.Powerbase.FuelModelPower Then
                 ' fuel modelling enabled
-                If c.Pitlane OrElse (c.FuelEmpty And MySettings.DisableOnEmpty = 1) Then
+                If c.Pitlane OrElse (c.FuelEmpty And MySettings.DisableOnEmpty = FuelEmptySlow) Then
                     ' send car to pit
                     db = SetPowerBits(db, MySettings.FuelPitlane)
 

@@ -305,24 +305,24 @@ Public Class RaceControl
             ' Laps credited from the pitlane, with pltime True, get no announcement.
             If c.LapCount > 0 AndAlso pltime = False Then
                 If RaceMode <> RaceModes.Qualify Then
-                    ' Sound 9 is played for the leader completing RaceDuration laps in a group
-                    ' race, 4 for the leader on any other lap, and 3 for every other car. In
-                    ' qualifying, 1 is played when the lap just run is the car's best and the car
-                    ' is first.
+                    ' SoundWinner is played for the leader completing RaceDuration laps in a group
+                    ' race, SoundLeading for the leader on any other lap, and SoundLap for every
+                    ' other car. In qualifying, SoundFantastic is played when the lap just run is
+                    ' the car's best and the car is first.
                     If RacePosition(c) = 1 Then
                         If c.LapCount = RaceDuration AndAlso RaceType = RaceTypes.TypeGRP Then
-                            PlaySound(9, c.DriverPronouced)
+                            PlaySound(SoundWinner, c.DriverPronouced)
                         Else
-                            PlaySound(4, c.DriverPronouced)
+                            PlaySound(SoundLeading, c.DriverPronouced)
                         End If
                     Else
-                        PlaySound(3, c.DriverPronouced)
+                        PlaySound(SoundLap, c.DriverPronouced)
                     End If
                 Else
                     If c.BestLap = c.LapCount AndAlso Race.RacePosition(c) = 1 Then
-                        PlaySound(1, c.DriverPronouced)
+                        PlaySound(SoundFantastic, c.DriverPronouced)
                     Else
-                        PlaySound(3, c.DriverPronouced)
+                        PlaySound(SoundLap, c.DriverPronouced)
                     End If
                 End If
             End If
@@ -388,7 +388,7 @@ Public Class RaceControl
         ' stops the clock and redraws.
         Select Case RaceMode
             Case RaceModes.Qualify
-                PlaySound(10, "")
+                PlaySound(SoundQlyFinish, "")
                 Lights.EndRace()
                 ' This is the position given to cars that set no qualifying lap: one past the
                 ' ranked cars, capped at 6. With 3 ranked cars, every other car gets 4, and the
@@ -712,9 +712,9 @@ Public Class RaceControl
                         ' change throttle on quartic or profile models
                         If MySettings.FuelLoadEnabled = True AndAlso c.PaceCar = False Then
                             Select Case MySettings.FuelModel
-                                Case 0
+                                Case Powerbase.FuelModelPower
                                     MainPB.UpdateThrottle(c)
-                                Case 1
+                                Case Powerbase.FuelModelThrottle
                                     If c.ProfileUsed = True Then
                                         MainPB.UpdateThrottleProfile(c)
                                     End If
