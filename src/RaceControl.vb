@@ -191,8 +191,7 @@ Public Class RaceControl
                     ' Trackcall on
                     ' stop the clock if its running
                     If MainForm.LedCountdownClock.Visible = True Then
-                        dim t as TimeSpan = MainForm.LedCountdownClock.Time
-                        If t.TotalSeconds > 0 Then
+                        If MainForm.LedCountdownClock.Time.TotalSeconds > 0 Then
                             MainForm.LedCountdownClock.Enabled = False
                         End If
                     End If
@@ -208,8 +207,7 @@ Public Class RaceControl
                     ' Trackcall off
                     ' start the clock if its running
                     If MainForm.LedCountdownClock.Visible = True Then
-                        dim t as TimeSpan = MainForm.LedCountdownClock.Time
-                        If t.TotalSeconds > 0 Then
+                        If MainForm.LedCountdownClock.Time.TotalSeconds > 0 Then
                             MainForm.LedCountdownClock.Enabled = True
                         End If
                     End If
@@ -230,7 +228,6 @@ Public Class RaceControl
     End Sub
     Public Sub StartRace(ByVal newRaceMode As RaceModes)
         Dim c As Car
-        Dim ti As New TimeSpan
         If newRaceMode = RaceModes.Qualify Then
             pRaceMode = RaceModes.Qualify
         Else
@@ -254,8 +251,7 @@ Public Class RaceControl
                 ' stopped; RunRace starts it on the go signal.
                 If RaceType = RaceTypes.TypeEND Then
                     MainForm.LedCountdownClock.Enabled = False
-                    ti = New TimeSpan(0, RaceDuration, 0)
-                    MainForm.LedCountdownClock.Time = ti
+                    MainForm.LedCountdownClock.Time = New TimeSpan(0, RaceDuration, 0)
                 End If
                 If MySettings.SoundGo <> "None" Then
                     MusicLibrary.stopPlay()
@@ -264,9 +260,8 @@ Public Class RaceControl
                 Lights.StartRace()
             Case RaceModes.Qualify
                 MainForm.LedCountdownClock.Enabled = False
-                ti = New TimeSpan(0, QualifyDuration, 0)
                 MainForm.LedCountdownClock.Visible = True
-                MainForm.LedCountdownClock.Time = ti
+                MainForm.LedCountdownClock.Time = New TimeSpan(0, QualifyDuration, 0)
                 ' Qualifying has no start phase and runs at once.
                 RunRace()
         End Select
@@ -440,7 +435,7 @@ Public Class RaceControl
             resultsAdapter.Fill(resultsTable)
 
             Dim lapsAdapter As New OleDb.OleDbDataAdapter("SELECT * FROM LAP", pConn)
-            Dim lapCommandBuilder2 As New OleDb.OleDbCommandBuilder(lapsAdapter)
+            Dim lapCommandBuilder As New OleDb.OleDbCommandBuilder(lapsAdapter)
             Dim lapRow As DataRow
             Dim lapsTable As New DataTable
             lapsAdapter.Fill(lapsTable)
@@ -481,7 +476,7 @@ Public Class RaceControl
                 End If
             Next
             lapsTable.Dispose()
-            lapCommandBuilder2.Dispose()
+            lapCommandBuilder.Dispose()
             lapsAdapter.Dispose()
 
 
@@ -898,7 +893,7 @@ Public Class RaceControl
                 frm.BeginInvoke(New EEPROMDataReceivedInvoker(AddressOf EEPROMDataReceived))
             Else
                 Dim c As Car
-                Dim thsettingsok As Boolean = False
+                Dim settingsResent As Boolean = False
                 Dim data As EEPROMData = CType(EEPROMDataQueue.Consume(), EEPROMData)
                 Dim i As Integer
 
@@ -919,7 +914,7 @@ Public Class RaceControl
                             MainPB.TraceFileComment("DEBUG: bad throttle config, car id = " & c.ID & ", expected " & c.CalcThrottle & ", got " & data.ThrottleConfig(c.ID - 1))
                             c.CalcThrottle = 0
                             MainPB.UpdateThrottle(c)
-                            thsettingsok = True
+                            settingsResent = True
                         End If
                         ' test throttle map
                         If c.ProfileUsed = True Then
@@ -929,7 +924,7 @@ Public Class RaceControl
                                     MainPB.TraceFileComment("DEBUG: bad throttle map, car id = " & c.ID & ", expected " & c.CalcProfile(i) & ", got " & data(c.ID - 1, i))
                                     c.CalcProfile(i) = data(c.ID - 1, i)
                                     MainPB.UpdateThrottleProfile(c)
-                                    thsettingsok = True
+                                    settingsResent = True
                                     ' Only the first mismatched profile entry per car is logged
                                     ' and triggers a resend.
                                     Exit For
@@ -937,9 +932,9 @@ Public Class RaceControl
                             Next
                         End If
                     Next
-                    ' thsettingsok is set whenever something was re-sent. The data is then
+                    ' settingsResent is set whenever something was re-sent. The data is then
                     ' requested again, so the next reply is checked as well.
-                    If thsettingsok = True Then
+                    If settingsResent = True Then
                         ' if something was re-sent re-get the EEPROM data
                         MainPB.GetEEPROMData()
                     End If
