@@ -366,10 +366,10 @@ Public Class Car
         ' Car, driver and throttle rows fall back independently; a missing car row gives cRowID -1
         ' and a colour taken from the car ID.
         If adoConnection.State = ConnectionState.Open Then
-            Dim adach As New OleDb.OleDbDataAdapter("SELECT * FROM DRIVER WHERE ID = ?", adoConnection)
-            adach.SelectCommand.Parameters.AddWithValue("?", driverID)
-            Dim dtch As New DataTable
-            adach.Fill(dtch)
+            Dim adad As New OleDb.OleDbDataAdapter("SELECT * FROM DRIVER WHERE ID = ?", adoConnection)
+            adad.SelectCommand.Parameters.AddWithValue("?", driverID)
+            Dim dtd As New DataTable
+            adad.Fill(dtd)
             Dim adac As New OleDb.OleDbDataAdapter("SELECT * FROM CAR WHERE ID = ?", adoConnection)
             adac.SelectCommand.Parameters.AddWithValue("?", carID)
             Dim dtc As New DataTable
@@ -416,15 +416,15 @@ Public Class Car
                 FuelTankSize = 50
             End If
 
-            If dtch.Rows.Count > 0 Then
+            If dtd.Rows.Count > 0 Then
                 dRowID = driverID
-                If Not IsDBNull(dtch.Rows(0)("NAME")) Then
-                    Driver = dtch.Rows(0)("NAME")
+                If Not IsDBNull(dtd.Rows(0)("NAME")) Then
+                    Driver = dtd.Rows(0)("NAME")
                 Else
                     Driver = "Car " & ID
                 End If
-                If Not IsDBNull(dtch.Rows(0)("PRONOUNCED")) Then
-                    DriverPronouced = dtch.Rows(0)("PRONOUNCED")
+                If Not IsDBNull(dtd.Rows(0)("PRONOUNCED")) Then
+                    DriverPronouced = dtd.Rows(0)("PRONOUNCED")
                 Else
                     DriverPronouced = Driver
                 End If
@@ -480,8 +480,8 @@ Public Class Car
             adoConnection.Close()
             dtc.Dispose()
             adac.Dispose()
-            dtch.Dispose()
-            adach.Dispose()
+            dtd.Dispose()
+            adad.Dispose()
         Else
             ' If the database could not be opened, every value falls back together, with a larger
             ' burn rate and tank than the missing-row defaults.
@@ -534,15 +534,15 @@ Public Class Car
 
     Public ReadOnly Property LastLapStr() As String
         Get
-            Dim NewTime As String
+            Dim NewLap As String
 
             If LapCount > 0 Then
-                NewTime = LapCount
+                NewLap = LapCount
             Else
-                NewTime = 0
+                NewLap = 0
             End If
 
-            Return NewTime
+            Return NewLap
         End Get
     End Property
 
@@ -1063,7 +1063,7 @@ Public Class Car
 
     Private Sub PacePlay()
 
-        Dim lastpitevent As Long
+        Dim playstart As Long
         Dim timerdelay As Long = 0
         Dim trackstop As Long
         Dim trackrestart As Long
@@ -1074,7 +1074,7 @@ Public Class Car
         timeBeginPeriod(1)
         Thread.CurrentThread.Priority = System.Threading.ThreadPriority.AboveNormal
 
-        lastpitevent = timeGetTime
+        playstart = timeGetTime
 
         MainPB.TraceFileComment("Start pace car throttle: ID=" & ID & " at " & Now.ToString("hh:mm:ss.fff"))
 
@@ -1109,7 +1109,7 @@ Public Class Car
                     MainPB.SetPaceCar(Me, PCThrottle.Value(3, LapThrottlePos) + PCThrottleVariance, PCThrottle.Modifiers(3, LapThrottlePos))
                 Else
                     'Work out how long until the next event
-                    timerdelay = ((LapThrottlePos + 1) * 100) - (timeGetTime - lastpitevent) + trackdelay
+                    timerdelay = ((LapThrottlePos + 1) * 100) - (timeGetTime - playstart) + trackdelay
 
                     'Wait until the next event
                     If timerdelay > 0 Then Thread.Sleep(timerdelay)
