@@ -721,19 +721,19 @@ Public Class Powerbase
         Dim plen As Boolean
         Dim distance As Long
         Dim speed As Integer
-        Dim reldistance As Integer
+        Dim throttle As Integer
         Dim brake As Boolean
         Dim pump As Boolean
         Dim eeprom As EEPROMData
         Dim pitinfo As PitData
         Dim i As Integer
         Dim status As Byte
-        Dim request As Byte, response As Byte, rdcount As Byte
+        Dim request As Byte, response As Byte, modebyte As Byte
         ' -1 never equals a received mode byte, so the first status frame always announces the
         ' race mode.
         Dim racemode As RaceControl.RaceModes = -1
         Dim raceinfo As RaceData
-        Dim racestopped As Integer
+        Dim jumpermask As Integer
         Dim carinfo As CarData
         Dim cartime As Boolean()
         Dim cardriver As Integer
@@ -790,10 +790,10 @@ Public Class Powerbase
                     If response = &H1 Then
 
                         status = ReadByte()
-                        rdcount = ReadByte()
-                        ' rdcount carries the race mode. racestopped is a per-car bit mask, used
+                        modebyte = ReadByte()
+                        ' modebyte carries the race mode. jumpermask holds a bit per car, used
                         ' below as the jumper flag.
-                        racestopped = ReadByte()
+                        jumpermask = ReadByte()
 
                         If status = &H2 Then
 
@@ -824,10 +824,10 @@ Public Class Powerbase
                             Case PBType.StartFinish
 
                                 ' is race mode changed
-                                If racemode <> rdcount Then
+                                If racemode <> modebyte Then
                                     ' race state has been changed in the powerbase firmware, let everyone know
                                     ' before we process the incoming race data
-                                    racemode = rdcount
+                                    racemode = modebyte
                                     ' Announced before the car data of the same frame is
                                     ' processed. Timing flags are cleared so every car must show
                                     ' activity again.
@@ -851,17 +851,17 @@ Public Class Powerbase
                                     For bytenum = 0 To 5
 
                                         ' set flags
-                                        jumper = BitHandling.IsBitSet(racestopped, bytenum)
+                                        jumper = BitHandling.IsBitSet(jumpermask, bytenum)
                                         pitentry = BitHandling.IsBitSet(data(bytenum)(0), 0)
                                         plen = BitHandling.IsBitSet(data(bytenum)(0), 1)
                                         ' Bytes 1 to 4 are a little-endian Int32 distance. Byte 5
                                         ' holds a 6-bit value in bits 0-5, pump in bit 6 and brake
                                         ' in bit 7.
                                         distance = BitConverter.ToInt32(data(bytenum), 1)
-                                        reldistance = (data(bytenum)(5) And &H3F)
+                                        throttle = (data(bytenum)(5) And &H3F)
                                         ' Scales the 6-bit value 0..63 to a percentage: 32 gives
                                         ' 50.79, rounded to 51.
-                                        speed = CInt(reldistance * 100 / 63)
+                                        speed = CInt(throttle * 100 / 63)
                                         brake = BitHandling.IsBitSet(data(bytenum)(5), 7)
                                         pump = BitHandling.IsBitSet(data(bytenum)(5), 6)
 
@@ -884,7 +884,7 @@ Public Class Powerbase
                                         End If
 
                                         ' send car data event
-                                        carinfo = New CarData(Cars(bytenum + 1), jumper, pitentry, distance, (data(bytenum)(5) And &H3F), speed, pump, brake)
+                                        carinfo = New CarData(Cars(bytenum + 1), jumper, pitentry, distance, throttle, speed, pump, brake)
                                         Race.CarDataQueue.Produce(carinfo)
                                         RaiseEvent CarDataReceived()
 
