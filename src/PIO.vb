@@ -1,5 +1,4 @@
 Option Strict On
-Imports Microsoft.VisualBasic
 
 ''' <summary>
 ''' Declares the native exports of IO.DLL for direct port access. The DLL must be found at run time,
