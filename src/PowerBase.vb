@@ -689,7 +689,7 @@ Public Class Powerbase
     End Sub
 
     Private Sub ReadInputPLPro()
-        ' read the rf link from the car and pulse it in a car data object
+        ' read the rf link from the car and pulse it in a pit data object
         Dim data As Byte
         Dim pitstatus As Boolean
         Dim carid As Integer
