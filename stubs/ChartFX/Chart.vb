@@ -283,11 +283,11 @@ Namespace SoftwareFX.ChartFX.Lite
                         For j As Integer = 0 To curve.Points.Count - 1
                             Dim p As PointPair = curve.Points(j)
                             If p.IsMissing Then Continue For
-                            Dim text As New TextObj(p.Y.ToString(pane.YAxis.Scale.Format), p.X, p.Y, CoordType.AxisXYScale, AlignH.Center, AlignV.Bottom)
-                            text.FontSpec = New FontSpec(Font.Name, Font.Size, pPointLabelColor, Font.Bold, False, False)
-                            text.FontSpec.Border.IsVisible = False
-                            text.FontSpec.Fill.IsVisible = False
-                            pane.GraphObjList.Add(text)
+                            Dim valueLabel As New TextObj(p.Y.ToString(pane.YAxis.Scale.Format), p.X, p.Y, CoordType.AxisXYScale, AlignH.Center, AlignV.Bottom)
+                            valueLabel.FontSpec = New FontSpec(Font.Name, Font.Size, pPointLabelColor, Font.Bold, False, False)
+                            valueLabel.FontSpec.Border.IsVisible = False
+                            valueLabel.FontSpec.Fill.IsVisible = False
+                            pane.GraphObjList.Add(valueLabel)
                         Next
                     Next
                 End If
