@@ -334,12 +334,12 @@ Partial Public Class MainForm
         Cursor.Current = Cursors.WaitCursor
 
         'This will load 6 car names
-        Cars(1).LoadData(CInt(MySettings.Car1), CInt(MySettings.Driver1), CInt(MySettings.Throttle1))
-        Cars(2).LoadData(CInt(MySettings.Car2), CInt(MySettings.Driver2), CInt(MySettings.Throttle2))
-        Cars(3).LoadData(CInt(MySettings.Car3), CInt(MySettings.Driver3), CInt(MySettings.Throttle3))
-        Cars(4).LoadData(CInt(MySettings.Car4), CInt(MySettings.Driver4), CInt(MySettings.Throttle4))
-        Cars(5).LoadData(CInt(MySettings.Car5), CInt(MySettings.Driver5), CInt(MySettings.Throttle5))
-        Cars(6).LoadData(CInt(MySettings.Car6), CInt(MySettings.Driver6), CInt(MySettings.Throttle6))
+        Cars(1).LoadData(MySettings.Car1, MySettings.Driver1, MySettings.Throttle1)
+        Cars(2).LoadData(MySettings.Car2, MySettings.Driver2, MySettings.Throttle2)
+        Cars(3).LoadData(MySettings.Car3, MySettings.Driver3, MySettings.Throttle3)
+        Cars(4).LoadData(MySettings.Car4, MySettings.Driver4, MySettings.Throttle4)
+        Cars(5).LoadData(MySettings.Car5, MySettings.Driver5, MySettings.Throttle5)
+        Cars(6).LoadData(MySettings.Car6, MySettings.Driver6, MySettings.Throttle6)
 
         'change the foreground colours of the labels and LED(s)
         For Each MyCar As Car In Cars
