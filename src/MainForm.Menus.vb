@@ -514,7 +514,7 @@ Partial Public Class MainForm
         '(re)set the active state of the menu system...
         '-parts depend on whether or not the database is available
         '-parts depend on whether or not racing is currently underway
-        Dim buff As String
+        Dim titlePrefix As String
         Dim okDB As Boolean
 
         'make sure there is a database present before we activate anything
@@ -542,9 +542,9 @@ Partial Public Class MainForm
                 ' The version is concatenated as Major "." Minor Release, with nothing between
                 ' Minor and Release. For example, 1, 2 and 3 show as "v1.23". Only the main
                 ' powerbase's PBPro flag is consulted.
-                buff = "Scalextric Sport Digital Console - Connected to PBPro v" + CStr(MainPB.VersionMajor) + "." + CStr(MainPB.VersionMinor) + CStr(MainPB.VersionRelease) + " - "
+                titlePrefix = "Scalextric Sport Digital Console - Connected to PBPro v" + CStr(MainPB.VersionMajor) + "." + CStr(MainPB.VersionMinor) + CStr(MainPB.VersionRelease) + " - "
             Else
-                buff = "Scalextric Sport Digital Console - "
+                titlePrefix = "Scalextric Sport Digital Console - "
             End If
             ConnectMenuItem.Enabled = False
             DisconnectMenuItem.Enabled = True
@@ -557,11 +557,11 @@ Partial Public Class MainForm
                     Select Case Race.RaceType
                         Case RaceControl.RaceTypes.TypeGRP
                             'Race is lap limited
-                            Me.Text = buff + "Race (Lap Limited)"
+                            Me.Text = titlePrefix + "Race (Lap Limited)"
                             LedCountdownClock.Visible = False
                         Case RaceControl.RaceTypes.TypeEND
                             'Race is time limited
-                            Me.Text = buff + "Race (Time Limited)"
+                            Me.Text = titlePrefix + "Race (Time Limited)"
                             ' In a time-limited race, the countdown is shown only while the race
                             ' is running.
                             If Race.RaceMode = RaceControl.RaceModes.RaceRun Then
@@ -594,7 +594,7 @@ Partial Public Class MainForm
 
                 Case RaceControl.RaceModes.Qualify
                     'Set the menu for Qualify mode
-                    Me.Text = buff + "Qualify"
+                    Me.Text = titlePrefix + "Qualify"
                     LedCountdownClock.Visible = True
 
                     RaceSettingsMenuItem.Enabled = True
