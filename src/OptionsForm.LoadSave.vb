@@ -6,7 +6,7 @@ Partial Public Class OptionsForm
     Private Sub OptionsForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim i As Integer
-        Dim lt As ComboBox
+        Dim cb As ComboBox
 
         SFPort.Items.Clear()
         PLPort.Items.Clear()
@@ -199,19 +199,19 @@ Partial Public Class OptionsForm
 
         ' Every item in cbarray must be a ComboBox, or the For Each cast throws
         ' InvalidCastException.
-        For Each lt In cbarray
-            lt.Items.Clear()
-            lt.Items.Add("None")
-            lt.Items.Add("Default")
+        For Each cb In cbarray
+            cb.Items.Clear()
+            cb.Items.Add("None")
+            cb.Items.Add("Default")
             ' Matching is by control Name, so renaming a sound control in the designer sends it to
             ' Case Else and its saved setting is not loaded.
-            Select Case lt.Name
+            Select Case cb.Name
                 Case "SoundGo"
                     wavename = MySettings.SoundGo
                 Case "SoundWinner"
                     wavename = MySettings.SoundWinner
                 Case "SoundLeading"
-                    lt.Items.Add("Speech")
+                    cb.Items.Add("Speech")
                     wavename = MySettings.SoundLeading
                 Case "SoundLap"
                     wavename = MySettings.SoundLap
@@ -222,7 +222,7 @@ Partial Public Class OptionsForm
                 Case "SoundPitGo"
                     wavename = MySettings.SoundPitGo
                 Case "SoundPitStop"
-                    lt.Items.Add("Speech")
+                    cb.Items.Add("Speech")
                     wavename = MySettings.SoundPitStop
                 Case "SoundRaceExit"
                     wavename = MySettings.SoundRaceExit
@@ -233,8 +233,8 @@ Partial Public Class OptionsForm
             End Select
             ' SoundGo offers no "Custom..." entry, so its only choices are None, Default and any
             ' saved name.
-            If lt.Name <> "SoundGo" Then
-                lt.Items.Add("Custom...")
+            If cb.Name <> "SoundGo" Then
+                cb.Items.Add("Custom...")
             End If
             ' An empty saved name is shown and saved as "Default".
             If wavename.Length = 0 Then
@@ -242,10 +242,10 @@ Partial Public Class OptionsForm
             End If
             ' A saved custom file name that is not a fixed choice is added as its own entry, so
             ' setting Text can select it and OK saves it unchanged.
-            If Not lt.Items.Contains(wavename) Then
-                lt.Items.Add(wavename)
+            If Not cb.Items.Contains(wavename) Then
+                cb.Items.Add(wavename)
             End If
-            lt.Text = wavename
+            cb.Text = wavename
         Next
 
         ' Keeps the dialog above the other console windows while it is open.
