@@ -120,8 +120,8 @@ Module MainModule
     Function TestDB(ByVal dbfile As String) As Boolean
         Dim cmd As OleDb.OleDbCommand
         Dim sql As String
-        Dim l2() As String = New String(3) {}
-        Dim ds As DataTable
+        Dim restrictions() As String = New String(3) {}
+        Dim tables As DataTable
         Dim cols As DataTable
         Dim conn As New System.Data.OleDb.OleDbConnection( _
            "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _
@@ -133,14 +133,14 @@ Module MainModule
             Else
                 ' The restriction slots are catalog, schema, table name and table type. Only the
                 ' type is set, so every user table is listed but views and system tables are not.
-                l2(3) = "Table"
-                ds = conn.GetSchema("Tables", l2)
-                If TestTable(ds, "Car") AndAlso _
-                TestTable(ds, "Track") Then
+                restrictions(3) = "Table"
+                tables = conn.GetSchema("Tables", restrictions)
+                If TestTable(tables, "Car") AndAlso _
+                TestTable(tables, "Track") Then
                     TestDB = True
-                    ' ds is the table list read before any CREATE, so each check sees the file as
-                    ' it was opened.
-                    If TestTable(ds, "Throttle") = False Then
+                    ' tables is the table list read before any CREATE, so each check sees the file
+                    ' as it was opened.
+                    If TestTable(tables, "Throttle") = False Then
                         sql = "CREATE TABLE Throttle (ID Counter, Name TEXT(50) NOT NULL, Val1 INTEGER NOT NULL, Val2 INTEGER NOT NULL, Val3 INTEGER NOT NULL, Val4 INTEGER NOT NULL, " & _
                             "Val5 INTEGER NOT NULL, Val6 INTEGER NOT NULL, Val7 INTEGER NOT NULL, Val8 INTEGER NOT NULL, " & _
                             "Val9 INTEGER NOT NULL, Val10 INTEGER NOT NULL, Val11 INTEGER NOT NULL, Val12 INTEGER NOT NULL, " & _
@@ -149,21 +149,21 @@ Module MainModule
                         cmd.ExecuteNonQuery()
                         cmd.Dispose()
                     End If
-                    If TestTable(ds, "PaceCar") = False Then
+                    If TestTable(tables, "PaceCar") = False Then
                         sql = "CREATE TABLE PaceCar (ID Counter, CarID INTEGER NOT NULL, TrackID INTEGER NOT NULL, StartThrottle INTEGER NOT NULL, " & _
                             "TargetLapTime LONG NOT NULL, LaneChange YESNO NOT NULL, PaceThrottleID INTEGER NOT NULL, PRIMARY KEY(ID))"
                         cmd = New OleDb.OleDbCommand(sql, conn)
                         cmd.ExecuteNonQuery()
                         cmd.Dispose()
                     End If
-                    If TestTable(ds, "PaceThrottle") = False Then
+                    If TestTable(tables, "PaceThrottle") = False Then
                         sql = "CREATE TABLE PaceThrottle (ID Counter, Name TEXT(50), Lap1Count INTEGER NOT NULL, " & _
                             "Lap2Count INTEGER NOT NULL, LapUserCount INTEGER NOT NULL, PRIMARY KEY(ID))"
                         cmd = New OleDb.OleDbCommand(sql, conn)
                         cmd.ExecuteNonQuery()
                         cmd.Dispose()
                     End If
-                    If TestTable(ds, "PaceThrottleValue") = False Then
+                    If TestTable(tables, "PaceThrottleValue") = False Then
                         sql = "CREATE TABLE PaceThrottleValue (ID Counter, PaceThrottleID INTEGER NOT NULL," & _
                             "FromStart LONG NOT NULL, Lap1 INTEGER NOT NULL, Lap2 INTEGER NOT NULL, LapUser INTEGER NOT NULL, PRIMARY KEY(ID))"
                         cmd = New OleDb.OleDbCommand(sql, conn)
