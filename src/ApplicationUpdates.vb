@@ -1,7 +1,6 @@
 Imports System.ComponentModel
 Imports System.Deployment.Application
 Imports System.Math
-Imports System.Windows.Forms
 
 ''' <summary>
 ''' The update flow runs through events: the check completes, an update may start, then progress and
