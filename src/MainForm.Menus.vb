@@ -87,7 +87,7 @@ Partial Public Class MainForm
         Close()
     End Sub
 
-    Private Sub SSDCWebsiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebsiteMenuItem.Click
+    Private Sub WebsiteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebsiteMenuItem.Click
         System.Diagnostics.Process.Start("http://www.slotcar-console.example/SSDC")
     End Sub
 
