@@ -101,7 +101,7 @@ Partial Public Class OptionsForm
         DynamicBrakeCheckBox.Checked = MySettings.DynamicBrake
 
         FuelLoadCheckBox.Checked = MySettings.FuelLoadEnabled
-        If MySettings.FuelModel = 1 Then
+        If MySettings.FuelModel = Powerbase.FuelModelThrottle Then
             ThrottleSimulation.Checked = True
             FuelPitlaneThrottle.Value = MySettings.FuelPitlane
         Else
@@ -122,9 +122,9 @@ Partial Public Class OptionsForm
         OldFuel75 = Fuel75.Value
 
         Select Case MySettings.DisableOnEmpty
-            Case 2
+            Case Powerbase.FuelEmptyDisable
                 EmptyDisable.Checked = True
-            Case 1
+            Case Powerbase.FuelEmptySlow
                 EmptySlow.Checked = True
             Case Else
                 EmptyIgnore.Checked = True
@@ -297,9 +297,9 @@ Partial Public Class OptionsForm
         ' FuelModel is stored as 1 for throttle simulation and 0 for power. On load, any value
         ' other than 1 selects power.
         If PowerSimulation.Checked = True Then
-            MySettings.FuelModel = 0
+            MySettings.FuelModel = Powerbase.FuelModelPower
         Else
-            MySettings.FuelModel = 1
+            MySettings.FuelModel = Powerbase.FuelModelThrottle
         End If
         MySettings.Fuel100 = Fuel100.Value
         ' Only the pitlane control that belongs to the chosen model is saved. The other control's
@@ -313,11 +313,11 @@ Partial Public Class OptionsForm
         ' These values are the reverse of the DisableOnEmpty mapping used on load: 2 disables, 1
         ' slows, 0 ignores.
         If EmptyDisable.Checked = True Then
-            MySettings.DisableOnEmpty = 2
+            MySettings.DisableOnEmpty = Powerbase.FuelEmptyDisable
         ElseIf EmptySlow.Checked = True Then
-            MySettings.DisableOnEmpty = 1
+            MySettings.DisableOnEmpty = Powerbase.FuelEmptySlow
         Else
-            MySettings.DisableOnEmpty = 0
+            MySettings.DisableOnEmpty = Powerbase.FuelEmptyIgnore
         End If
 
         ' Any stored value outside 1 to 3 loads as the brake option, so only these three values
