@@ -146,7 +146,7 @@ Public Class RegistrySettings
         SoundQlyFinish = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "SoundQlyFinish", "Default")
 
         FuelLoadEnabled = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "FuelLoadEnabled", True)
-        FuelModel = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "FuelModel", 0)
+        FuelModel = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "FuelModel", Powerbase.FuelModelPower)
         ' These defaults fall from 100 to 50 as the suffix rises, with Fuel75 and Fuel100 both 50.
         ' They apply only until a value has been saved.
         Fuel0 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "Fuel0", 100)
@@ -155,7 +155,7 @@ Public Class RegistrySettings
         Fuel75 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "Fuel75", 50)
         Fuel100 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "Fuel100", 50)
         FuelPitlane = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "FuelPitlane", 40)
-        DisableOnEmpty = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "DisableOnEmpty", 0)
+        DisableOnEmpty = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "DisableOnEmpty", Powerbase.FuelEmptyIgnore)
         ' The Integer default 5 becomes 5D here. A saved value comes back from text, not a DWORD,
         ' because Save writes Decimal as a string.
         RefuelRate = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\SSD Console", "RefuelRate", 5)
