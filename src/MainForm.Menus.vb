@@ -87,7 +87,7 @@ Partial Public Class MainForm
         Close()
     End Sub
 
-    Private Sub SSDCWebsiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebsiteMenuItem.Click
+    Private Sub WebsiteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebsiteMenuItem.Click
         System.Diagnostics.Process.Start("http://www.slotcar-console.example/SSDC")
     End Sub
 
@@ -334,12 +334,12 @@ Partial Public Class MainForm
         Cursor.Current = Cursors.WaitCursor
 
         'This will load 6 car names
-        Cars(1).LoadData(CInt(MySettings.Car1), CInt(MySettings.Driver1), CInt(MySettings.Throttle1))
-        Cars(2).LoadData(CInt(MySettings.Car2), CInt(MySettings.Driver2), CInt(MySettings.Throttle2))
-        Cars(3).LoadData(CInt(MySettings.Car3), CInt(MySettings.Driver3), CInt(MySettings.Throttle3))
-        Cars(4).LoadData(CInt(MySettings.Car4), CInt(MySettings.Driver4), CInt(MySettings.Throttle4))
-        Cars(5).LoadData(CInt(MySettings.Car5), CInt(MySettings.Driver5), CInt(MySettings.Throttle5))
-        Cars(6).LoadData(CInt(MySettings.Car6), CInt(MySettings.Driver6), CInt(MySettings.Throttle6))
+        Cars(1).LoadData(MySettings.Car1, MySettings.Driver1, MySettings.Throttle1)
+        Cars(2).LoadData(MySettings.Car2, MySettings.Driver2, MySettings.Throttle2)
+        Cars(3).LoadData(MySettings.Car3, MySettings.Driver3, MySettings.Throttle3)
+        Cars(4).LoadData(MySettings.Car4, MySettings.Driver4, MySettings.Throttle4)
+        Cars(5).LoadData(MySettings.Car5, MySettings.Driver5, MySettings.Throttle5)
+        Cars(6).LoadData(MySettings.Car6, MySettings.Driver6, MySettings.Throttle6)
 
         'change the foreground colours of the labels and LED(s)
         For Each MyCar As Car In Cars
@@ -514,7 +514,7 @@ Partial Public Class MainForm
         '(re)set the active state of the menu system...
         '-parts depend on whether or not the database is available
         '-parts depend on whether or not racing is currently underway
-        Dim buff As String
+        Dim titlePrefix As String
         Dim okDB As Boolean
 
         'make sure there is a database present before we activate anything
@@ -542,9 +542,9 @@ Partial Public Class MainForm
                 ' The version is concatenated as Major "." Minor Release, with nothing between
                 ' Minor and Release. For example, 1, 2 and 3 show as "v1.23". Only the main
                 ' powerbase's PBPro flag is consulted.
-                buff = "Scalextric Sport Digital Console - Connected to PBPro v" + CStr(MainPB.VersionMajor) + "." + CStr(MainPB.VersionMinor) + CStr(MainPB.VersionRelease) + " - "
+                titlePrefix = "Scalextric Sport Digital Console - Connected to PBPro v" + CStr(MainPB.VersionMajor) + "." + CStr(MainPB.VersionMinor) + CStr(MainPB.VersionRelease) + " - "
             Else
-                buff = "Scalextric Sport Digital Console - "
+                titlePrefix = "Scalextric Sport Digital Console - "
             End If
             ConnectMenuItem.Enabled = False
             DisconnectMenuItem.Enabled = True
@@ -557,11 +557,11 @@ Partial Public Class MainForm
                     Select Case Race.RaceType
                         Case RaceControl.RaceTypes.TypeGRP
                             'Race is lap limited
-                            Me.Text = buff + "Race (Lap Limited)"
+                            Me.Text = titlePrefix + "Race (Lap Limited)"
                             LedCountdownClock.Visible = False
                         Case RaceControl.RaceTypes.TypeEND
                             'Race is time limited
-                            Me.Text = buff + "Race (Time Limited)"
+                            Me.Text = titlePrefix + "Race (Time Limited)"
                             ' In a time-limited race, the countdown is shown only while the race
                             ' is running.
                             If Race.RaceMode = RaceControl.RaceModes.RaceRun Then
@@ -594,7 +594,7 @@ Partial Public Class MainForm
 
                 Case RaceControl.RaceModes.Qualify
                     'Set the menu for Qualify mode
-                    Me.Text = buff + "Qualify"
+                    Me.Text = titlePrefix + "Qualify"
                     LedCountdownClock.Visible = True
 
                     RaceSettingsMenuItem.Enabled = True

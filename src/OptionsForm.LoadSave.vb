@@ -6,7 +6,7 @@ Partial Public Class OptionsForm
     Private Sub OptionsForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim i As Integer
-        Dim lt As ComboBox
+        Dim cb As ComboBox
 
         SFPort.Items.Clear()
         PLPort.Items.Clear()
@@ -101,7 +101,7 @@ Partial Public Class OptionsForm
         DynamicBrakeCheckBox.Checked = MySettings.DynamicBrake
 
         FuelLoadCheckBox.Checked = MySettings.FuelLoadEnabled
-        If MySettings.FuelModel = 1 Then
+        If MySettings.FuelModel = Powerbase.FuelModelThrottle Then
             ThrottleSimulation.Checked = True
             FuelPitlaneThrottle.Value = MySettings.FuelPitlane
         Else
@@ -122,9 +122,9 @@ Partial Public Class OptionsForm
         OldFuel75 = Fuel75.Value
 
         Select Case MySettings.DisableOnEmpty
-            Case 2
+            Case Powerbase.FuelEmptyDisable
                 EmptyDisable.Checked = True
-            Case 1
+            Case Powerbase.FuelEmptySlow
                 EmptySlow.Checked = True
             Case Else
                 EmptyIgnore.Checked = True
@@ -199,19 +199,19 @@ Partial Public Class OptionsForm
 
         ' Every item in cbarray must be a ComboBox, or the For Each cast throws
         ' InvalidCastException.
-        For Each lt In cbarray
-            lt.Items.Clear()
-            lt.Items.Add("None")
-            lt.Items.Add("Default")
+        For Each cb In cbarray
+            cb.Items.Clear()
+            cb.Items.Add("None")
+            cb.Items.Add("Default")
             ' Matching is by control Name, so renaming a sound control in the designer sends it to
             ' Case Else and its saved setting is not loaded.
-            Select Case lt.Name
+            Select Case cb.Name
                 Case "SoundGo"
                     wavename = MySettings.SoundGo
                 Case "SoundWinner"
                     wavename = MySettings.SoundWinner
                 Case "SoundLeading"
-                    lt.Items.Add("Speech")
+                    cb.Items.Add("Speech")
                     wavename = MySettings.SoundLeading
                 Case "SoundLap"
                     wavename = MySettings.SoundLap
@@ -222,7 +222,7 @@ Partial Public Class OptionsForm
                 Case "SoundPitGo"
                     wavename = MySettings.SoundPitGo
                 Case "SoundPitStop"
-                    lt.Items.Add("Speech")
+                    cb.Items.Add("Speech")
                     wavename = MySettings.SoundPitStop
                 Case "SoundRaceExit"
                     wavename = MySettings.SoundRaceExit
@@ -233,8 +233,8 @@ Partial Public Class OptionsForm
             End Select
             ' SoundGo offers no "Custom..." entry, so its only choices are None, Default and any
             ' saved name.
-            If lt.Name <> "SoundGo" Then
-                lt.Items.Add("Custom...")
+            If cb.Name <> "SoundGo" Then
+                cb.Items.Add("Custom...")
             End If
             ' An empty saved name is shown and saved as "Default".
             If wavename.Length = 0 Then
@@ -242,10 +242,10 @@ Partial Public Class OptionsForm
             End If
             ' A saved custom file name that is not a fixed choice is added as its own entry, so
             ' setting Text can select it and OK saves it unchanged.
-            If Not lt.Items.Contains(wavename) Then
-                lt.Items.Add(wavename)
+            If Not cb.Items.Contains(wavename) Then
+                cb.Items.Add(wavename)
             End If
-            lt.Text = wavename
+            cb.Text = wavename
         Next
 
         ' Keeps the dialog above the other console windows while it is open.
@@ -297,9 +297,9 @@ Partial Public Class OptionsForm
         ' FuelModel is stored as 1 for throttle simulation and 0 for power. On load, any value
         ' other than 1 selects power.
         If PowerSimulation.Checked = True Then
-            MySettings.FuelModel = 0
+            MySettings.FuelModel = Powerbase.FuelModelPower
         Else
-            MySettings.FuelModel = 1
+            MySettings.FuelModel = Powerbase.FuelModelThrottle
         End If
         MySettings.Fuel100 = Fuel100.Value
         ' Only the pitlane control that belongs to the chosen model is saved. The other control's
@@ -313,11 +313,11 @@ Partial Public Class OptionsForm
         ' These values are the reverse of the DisableOnEmpty mapping used on load: 2 disables, 1
         ' slows, 0 ignores.
         If EmptyDisable.Checked = True Then
-            MySettings.DisableOnEmpty = 2
+            MySettings.DisableOnEmpty = Powerbase.FuelEmptyDisable
         ElseIf EmptySlow.Checked = True Then
-            MySettings.DisableOnEmpty = 1
+            MySettings.DisableOnEmpty = Powerbase.FuelEmptySlow
         Else
-            MySettings.DisableOnEmpty = 0
+            MySettings.DisableOnEmpty = Powerbase.FuelEmptyIgnore
         End If
 
         ' Any stored value outside 1 to 3 loads as the brake option, so only these three values
