@@ -22,9 +22,7 @@ Public Class PaceCarEdit
         ''' The combo box shows the throttle name.
         ''' </summary>
         Public Overrides Function ToString() As String
-            Dim tmpItem As String
-            tmpItem = Name
-            Return tmpItem
+            Return Name
         End Function
 
     End Class

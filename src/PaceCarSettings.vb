@@ -193,9 +193,7 @@ Public Class PaceCarSettings
         End Sub
         ' Here is the key part: the list shows the name
         Public Overrides Function ToString() As String
-            Dim n As String
-            n = Name
-            Return n
+            Return Name
         End Function
     End Class
 
