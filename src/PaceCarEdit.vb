@@ -1,6 +1,6 @@
 Public Class PaceCarEdit
     Private PaceCar As Car
-    Private PaceCarSettings(6) As Boolean
+    Private SavedPaceFlags(6) As Boolean
     Private dragObj As Object
     Private clickItem As Integer
     Private v1 As ZedGraph.LineObj
@@ -543,7 +543,7 @@ Public Class PaceCarEdit
         For Each c In Cars
             ' Restore each car's pace-car flag as it was when the form opened. The array is
             ' indexed by car ID and sized for IDs up to 6.
-            c.PaceCar = PaceCarSettings(c.ID)
+            c.PaceCar = SavedPaceFlags(c.ID)
             c.PCThrottle.Editing = False
         Next
         If MainPB.IsOpen Then
@@ -558,7 +558,7 @@ Public Class PaceCarEdit
         Dim c As Car
         For Each c In Cars
             ' Taken before anything on this form, such as Play, changes a car's flag.
-            PaceCarSettings(c.ID) = c.PaceCar
+            SavedPaceFlags(c.ID) = c.PaceCar
         Next
         SelectPaceCar(1, 0)
     End Sub
