@@ -134,17 +134,17 @@ Public Class PaceCarSettings
         If MyConnection.State = ConnectionState.Open Then
             ' It's open
         End If
-        Dim MyCommand As System.Data.OleDb.OleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM PaceThrottle ORDER BY Name", MyConnection)
-        Dim MyDataSet As DataTable = New DataTable
-        MyCommand.Fill(MyDataSet)
-        For i As Integer = 0 To MyDataSet.Rows.Count - 1
+        Dim MyAdapter As System.Data.OleDb.OleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM PaceThrottle ORDER BY Name", MyConnection)
+        Dim MyTable As DataTable = New DataTable
+        MyAdapter.Fill(MyTable)
+        For i As Integer = 0 To MyTable.Rows.Count - 1
             ' Create a new list item
-            NewItem = New myListItem(CInt(MyDataSet.Rows(i).Item("ID")), CStr(MyDataSet.Rows(i).Item("Name")))
+            NewItem = New myListItem(CInt(MyTable.Rows(i).Item("ID")), CStr(MyTable.Rows(i).Item("Name")))
             ' Add to the throttle list
             ThrottleList.Items.Add(NewItem)
         Next i
-        MyDataSet.Dispose()
-        MyCommand.Dispose()
+        MyTable.Dispose()
+        MyAdapter.Dispose()
         ' Now, close the connection
         MyConnection.Close()
         MyConnection.Dispose()
