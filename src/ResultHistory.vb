@@ -375,13 +375,13 @@ Partial Public Class ResultHistory
         Dim rdr As OleDbDataReader
         Dim maxList, avgList As New PointPairList
         Dim row, cnt, lapCount, totalLaps As Integer
-        Dim minLap, avgLap, ovrLap As Decimal
+        Dim bandHeight, avgLap, ovrLap As Decimal
         Dim totalMax, totalMin, tmpMax, tmpMin, tmpTime, totalTime As Long
         Dim xStrings() As String
         Dim myHiLowCurve As HiLowBarItem
         Dim myCurve As LineItem
         Dim bar As BoxObj
-        Dim bb As TextObj
+        Dim bandLabel As TextObj
         Dim lo As LineObj
         Dim tt As TextObj
 
@@ -514,12 +514,12 @@ Partial Public Class ResultHistory
 
             ' The band height is a tenth of the spread between overall max and min, in seconds: 90
             ' s and 70 s give 2 s.
-            minLap = ((totalMax / 1000) - (totalMin / 1000)) / 10
+            bandHeight = ((totalMax / 1000) - (totalMin / 1000)) / 10
 
             If totalMax > 0 Then
                 ' X runs as a fraction of the chart width (0 to 1) and Y in scale units. The
-                ' band's top edge sits at the overall maximum and it extends minLap downward.
-                bar = New BoxObj(0, totalMax / 1000, 1, minLap, Color.Empty, Color.FromArgb(255, 128, 128))
+                ' band's top edge sits at the overall maximum and it extends bandHeight downward.
+                bar = New BoxObj(0, totalMax / 1000, 1, bandHeight, Color.Empty, Color.FromArgb(255, 128, 128))
                 bar.Location.CoordinateFrame = CoordType.XChartFractionYScale
                 bar.Location.AlignH = AlignH.Left
                 bar.Location.AlignV = AlignV.Top
@@ -527,21 +527,21 @@ Partial Public Class ResultHistory
                 bar.ZOrder = ZOrder.F_BehindGrid
                 Graph2.GraphPane.GraphObjList.Add(bar)
 
-                bb = New TextObj("Overall Maximum", 0, totalMax / 1000)
-                bb.Location.CoordinateFrame = CoordType.XChartFractionYScale
-                bb.ZOrder = ZOrder.A_InFront
-                bb.FontSpec.FontColor = Color.Red
-                bb.Location.AlignV = AlignV.Bottom
-                bb.Location.AlignH = AlignH.Left
-                bb.FontSpec.Border.IsVisible = False
-                bb.FontSpec.Fill.IsVisible = False
-                Graph2.GraphPane.GraphObjList.Add(bb)
+                bandLabel = New TextObj("Overall Maximum", 0, totalMax / 1000)
+                bandLabel.Location.CoordinateFrame = CoordType.XChartFractionYScale
+                bandLabel.ZOrder = ZOrder.A_InFront
+                bandLabel.FontSpec.FontColor = Color.Red
+                bandLabel.Location.AlignV = AlignV.Bottom
+                bandLabel.Location.AlignH = AlignH.Left
+                bandLabel.FontSpec.Border.IsVisible = False
+                bandLabel.FontSpec.Fill.IsVisible = False
+                Graph2.GraphPane.GraphObjList.Add(bandLabel)
             End If
 
             If totalMin > 0 Then
-                ' The top edge is at totalMin + minLap with the same height, so this band covers
-                ' the overall minimum up to one band above it.
-                bar = New BoxObj(0, (totalMin / 1000) + minLap, 1, minLap, Color.Empty, Color.FromArgb(128, 128, 255))
+                ' The top edge is at totalMin + bandHeight with the same height, so this band
+                ' covers the overall minimum up to one band above it.
+                bar = New BoxObj(0, (totalMin / 1000) + bandHeight, 1, bandHeight, Color.Empty, Color.FromArgb(128, 128, 255))
                 bar.Location.CoordinateFrame = CoordType.XChartFractionYScale
                 bar.Location.AlignH = AlignH.Left
                 bar.Location.AlignV = AlignV.Top
@@ -549,15 +549,15 @@ Partial Public Class ResultHistory
                 bar.ZOrder = ZOrder.F_BehindGrid
                 Graph2.GraphPane.GraphObjList.Add(bar)
 
-                bb = New TextObj("Overall Minimum", 0, totalMin / 1000)
-                bb.Location.CoordinateFrame = CoordType.XChartFractionYScale
-                bb.ZOrder = ZOrder.A_InFront
-                bb.FontSpec.FontColor = Color.Blue
-                bb.Location.AlignV = AlignV.Top
-                bb.Location.AlignH = AlignH.Left
-                bb.FontSpec.Border.IsVisible = False
-                bb.FontSpec.Fill.IsVisible = False
-                Graph2.GraphPane.GraphObjList.Add(bb)
+                bandLabel = New TextObj("Overall Minimum", 0, totalMin / 1000)
+                bandLabel.Location.CoordinateFrame = CoordType.XChartFractionYScale
+                bandLabel.ZOrder = ZOrder.A_InFront
+                bandLabel.FontSpec.FontColor = Color.Blue
+                bandLabel.Location.AlignV = AlignV.Top
+                bandLabel.Location.AlignH = AlignH.Left
+                bandLabel.FontSpec.Border.IsVisible = False
+                bandLabel.FontSpec.Fill.IsVisible = False
+                Graph2.GraphPane.GraphObjList.Add(bandLabel)
             End If
 
             If totalLaps > 0 Then
@@ -832,15 +832,15 @@ Partial Public Class ResultHistory
         Dim curve As Integer
         Dim lineCurve As LineItem
         Dim pane As GraphPane
-        Dim gGList As Collection
+        Dim graphList As Collection
         Dim graph As ZedGraphControl
 
-        gGList = New Collection
+        graphList = New Collection
         ' Only these two graphs draw one line per result.
-        gGList.Add(Graph1)
-        gGList.Add(Graph4)
+        graphList.Add(Graph1)
+        graphList.Add(Graph4)
 
-        For Each graph In gGList
+        For Each graph In graphList
 
             pane = graph.GraphPane
 
