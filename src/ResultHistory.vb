@@ -107,8 +107,8 @@ Partial Public Class ResultHistory
             rdr = cmd.ExecuteReader
 
             Do While rdr.Read
-                dateNode = dRoot.Nodes.Add(rdr(0), rdr(1), 3, 3)
-                dateNode.Tag = rdr(0)
+                idNode = dRoot.Nodes.Add(rdr(0), rdr(1), 3, 3)
+                idNode.Tag = rdr(0)
             Loop
 
             rdr.Close()
@@ -117,8 +117,8 @@ Partial Public Class ResultHistory
             rdr = cmd.ExecuteReader
 
             Do While rdr.Read
-                dateNode = cRoot.Nodes.Add(rdr(0), rdr(1), 4, 4)
-                dateNode.Tag = rdr(0)
+                idNode = cRoot.Nodes.Add(rdr(0), rdr(1), 4, 4)
+                idNode.Tag = rdr(0)
             Loop
 
             rdr.Close()
