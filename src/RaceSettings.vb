@@ -76,9 +76,9 @@ Public Class RaceSettings
         End If
 
         RaceTypeList.Items.Clear()
-        Dim rti As New myListItem(1, "Lap Limited")
+        Dim rti As New myListItem(RaceControl.RaceTypes.TypeGRP, "Lap Limited")
         RaceTypeList.Items.Add(rti)
-        rti = New myListItem(2, "Time Limited")
+        rti = New myListItem(RaceControl.RaceTypes.TypeEND, "Time Limited")
         RaceTypeList.Items.Add(rti)
         ' Race type IDs are 1 for laps and 2 for time. A saved value other than these leaves
         ' nothing selected, and OK stays disabled until one is picked.
@@ -688,7 +688,7 @@ Public Class RaceSettings
 
     Private Sub RaceTypeList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RaceTypeList.SelectedIndexChanged
         ' Any ID but 1 shows minutes, including -1 for no selection.
-        If GetListID(RaceTypeList) = 1 Then
+        If GetListID(RaceTypeList) = RaceControl.RaceTypes.TypeGRP Then
             RaceUnitsLabel.Text = "laps"
         Else
             RaceUnitsLabel.Text = "minutes"
