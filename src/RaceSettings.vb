@@ -76,10 +76,10 @@ Public Class RaceSettings
         End If
 
         RaceTypeList.Items.Clear()
-        Dim rti As New myListItem(RaceControl.RaceTypes.TypeGRP, "Lap Limited")
-        RaceTypeList.Items.Add(rti)
-        rti = New myListItem(RaceControl.RaceTypes.TypeEND, "Time Limited")
-        RaceTypeList.Items.Add(rti)
+        Dim item As New myListItem(RaceControl.RaceTypes.TypeGRP, "Lap Limited")
+        RaceTypeList.Items.Add(item)
+        item = New myListItem(RaceControl.RaceTypes.TypeEND, "Time Limited")
+        RaceTypeList.Items.Add(item)
         ' Race type IDs are 1 for laps and 2 for time. A saved value other than these leaves
         ' nothing selected, and OK stays disabled until one is picked.
         SetListID(RaceTypeList, MySettings.RaceType)
@@ -121,13 +121,13 @@ Public Class RaceSettings
             For i = 0 To (driverTable.Rows.Count - 1)
                 ' The same item object goes into all six lists. Row values are converted
                 ' implicitly, so a NULL ID or NAME throws InvalidCastException.
-                rti = New myListItem(driverTable.Rows(i).Item("ID"), driverTable.Rows(i).Item("NAME"))
-                Driver1List.Items.Add(rti)
-                Driver2List.Items.Add(rti)
-                Driver3List.Items.Add(rti)
-                Driver4List.Items.Add(rti)
-                Driver5List.Items.Add(rti)
-                Driver6List.Items.Add(rti)
+                item = New myListItem(driverTable.Rows(i).Item("ID"), driverTable.Rows(i).Item("NAME"))
+                Driver1List.Items.Add(item)
+                Driver2List.Items.Add(item)
+                Driver3List.Items.Add(item)
+                Driver4List.Items.Add(item)
+                Driver5List.Items.Add(item)
+                Driver6List.Items.Add(item)
             Next
 
             carAdapter = New OleDbDataAdapter("SELECT * FROM CAR ORDER BY DESCRIPTION", conn)
@@ -146,13 +146,13 @@ Public Class RaceSettings
             Car5List.Items.Add(li)
             Car6List.Items.Add(li)
             For i = 0 To (carTable.Rows.Count - 1)
-                rti = New myListItem(carTable.Rows(i).Item("ID"), carTable.Rows(i).Item("DESCRIPTION"))
-                Car1List.Items.Add(rti)
-                Car2List.Items.Add(rti)
-                Car3List.Items.Add(rti)
-                Car4List.Items.Add(rti)
-                Car5List.Items.Add(rti)
-                Car6List.Items.Add(rti)
+                item = New myListItem(carTable.Rows(i).Item("ID"), carTable.Rows(i).Item("DESCRIPTION"))
+                Car1List.Items.Add(item)
+                Car2List.Items.Add(item)
+                Car3List.Items.Add(item)
+                Car4List.Items.Add(item)
+                Car5List.Items.Add(item)
+                Car6List.Items.Add(item)
             Next
 
             throttleAdapter = New OleDbDataAdapter("SELECT * FROM THROTTLE ORDER BY NAME", conn)
@@ -171,13 +171,13 @@ Public Class RaceSettings
             Throttle5List.Items.Add(li)
             Throttle6List.Items.Add(li)
             For i = 0 To (throttleTable.Rows.Count - 1)
-                rti = New myListItem(throttleTable.Rows(i).Item("ID"), throttleTable.Rows(i).Item("NAME"))
-                Throttle1List.Items.Add(rti)
-                Throttle2List.Items.Add(rti)
-                Throttle3List.Items.Add(rti)
-                Throttle4List.Items.Add(rti)
-                Throttle5List.Items.Add(rti)
-                Throttle6List.Items.Add(rti)
+                item = New myListItem(throttleTable.Rows(i).Item("ID"), throttleTable.Rows(i).Item("NAME"))
+                Throttle1List.Items.Add(item)
+                Throttle2List.Items.Add(item)
+                Throttle3List.Items.Add(item)
+                Throttle4List.Items.Add(item)
+                Throttle5List.Items.Add(item)
+                Throttle6List.Items.Add(item)
             Next
 
             trackAdapter = New OleDbDataAdapter("SELECT * FROM TRACK ORDER BY NAME", conn)
@@ -185,8 +185,8 @@ Public Class RaceSettings
             trackAdapter.Fill(trackTable)
             TrackList.Items.Clear()
             For i = 0 To (trackTable.Rows.Count - 1)
-                rti = New myListItem(trackTable.Rows(i).Item("ID"), trackTable.Rows(i).Item("NAME"))
-                TrackList.Items.Add(rti)
+                item = New myListItem(trackTable.Rows(i).Item("ID"), trackTable.Rows(i).Item("NAME"))
+                TrackList.Items.Add(item)
             Next
 
             ' These calls raise SelectedIndexChanged, so the duplicate rules also run during Load.
