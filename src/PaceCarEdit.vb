@@ -407,13 +407,13 @@ Public Class PaceCarEdit
 
         If ThrottleChart.GraphPane.CurveList.Count > 0 AndAlso Not (PaceCar Is Nothing) Then
             Dim max As Integer = ThrottleChart.GraphPane.CurveList(0).Points.Count
-            Dim count As Integer
+            Dim position As Integer
 
-            count = PaceCar.LapThrottlePos
+            position = PaceCar.LapThrottlePos
             ' LapThrottlePos is used as a sample index; values outside the drawn curve leave the
             ' marker where it is.
-            If count >= 0 AndAlso count < max Then
-                vplay.Location.X = count / 10
+            If position >= 0 AndAlso position < max Then
+                vplay.Location.X = position / 10
                 ThrottleChart.Refresh()
             End If
 
