@@ -177,24 +177,24 @@ Public Class PaceCarEdit
         End If
     End Sub
     Private Sub ToggleLaneChange()
-        Dim v1, v2, p As Double
+        Dim rangeStart, rangeEnd, p As Double
         Dim bitval As Boolean
         Dim i As Integer
 
         If clickItem >= 0 Then
-            v1 = Math.Min(Me.v1.Location.X, Me.v2.Location.X)
-            v2 = Math.Max(Me.v1.Location.X, Me.v2.Location.X)
+            rangeStart = Math.Min(Me.v1.Location.X, Me.v2.Location.X)
+            rangeEnd = Math.Max(Me.v1.Location.X, Me.v2.Location.X)
 
             ' Every point in the range gets the opposite of the clicked point's bit, so a range
             ' with mixed settings becomes uniform rather than each point flipping.
             bitval = BitHandling.IsBitSet(PaceCar.PCThrottle.Modifiers(3, clickItem), 0)
 
             p = clickItem / 10
-            If (p >= v1 AndAlso p <= v2) Then
+            If (p >= rangeStart AndAlso p <= rangeEnd) Then
                 'We need to account for moving a section of points
                 For i = 0 To PaceCar.PCThrottle.Count(3) - 1
                     p = i / 10
-                    If (p >= v1 AndAlso p <= v2) Then
+                    If (p >= rangeStart AndAlso p <= rangeEnd) Then
                         'We need to change this one
                         PaceCar.PCThrottle.Modifiers(3, i) = BitHandling.BitSet(PaceCar.PCThrottle.Modifiers(3, i), 0, Not bitval)
                         ' Z is copied from the modifier so the gradient recolours the point.
@@ -216,7 +216,7 @@ Public Class PaceCarEdit
     Private Function MouseUpHandler(ByVal sender As ZedGraph.ZedGraphControl, ByVal e As System.Windows.Forms.MouseEventArgs) As Boolean Handles ThrottleChart.MouseUpEvent
 
         If e.Button = Windows.Forms.MouseButtons.Left AndAlso Not dragObj Is Nothing Then
-            Dim v1, v2, p, vx, vy As Double
+            Dim rangeStart, rangeEnd, p, vx, vy As Double
 
             If dragObj.GetType Is GetType(ZedGraph.LineObj) Then
                 Dim d As ZedGraph.LineObj = dragObj
@@ -245,8 +245,8 @@ Public Class PaceCarEdit
             ElseIf dragObj.GetType Is GetType(ZedGraph.PointPair) Then
                 Dim d As ZedGraph.PointPair = dragObj
                 'Check for a change across all points, only applies to the first curve index
-                v1 = Math.Min(Me.v1.Location.X, Me.v2.Location.X)
-                v2 = Math.Max(Me.v1.Location.X, Me.v2.Location.X)
+                rangeStart = Math.Min(Me.v1.Location.X, Me.v2.Location.X)
+                rangeEnd = Math.Max(Me.v1.Location.X, Me.v2.Location.X)
                 ThrottleChart.GraphPane.ReverseTransform(e.Location, vx, vy)
                 ' Throttle positions are whole numbers from 0 to 63, matching the Y axis.
                 If vy < 0 Then
@@ -259,11 +259,11 @@ Public Class PaceCarEdit
                 ' When the dragged point lies between the guides, every sample in the range takes
                 ' the new value; otherwise only the dragged point changes. The data is written
                 ' here; the move handler only changes what is drawn.
-                If (p >= v1 AndAlso p <= v2) Then
+                If (p >= rangeStart AndAlso p <= rangeEnd) Then
                     'We need to account for moving a section of points
                     For i As Integer = 0 To PaceCar.PCThrottle.Count(3) - 1
                         p = i / 10
-                        If (p >= v1 AndAlso p <= v2) Then
+                        If (p >= rangeStart AndAlso p <= rangeEnd) Then
                             'We need to change this one
                             PaceCar.PCThrottle.Value(3, i) = vy
                             ThrottleChart.GraphPane.CurveList(0).Points(i).Y = PaceCar.PCThrottle.Value(3, i)
@@ -290,7 +290,7 @@ Public Class PaceCarEdit
         Dim dataObj As Object = Nothing
 
         If e.Button = Windows.Forms.MouseButtons.Left AndAlso Not dragObj Is Nothing Then
-            Dim w1, w2, vx, vy As Double
+            Dim rangeStart, rangeEnd, vx, vy As Double
             If dragObj.GetType Is GetType(ZedGraph.LineObj) Then
                 Dim d As ZedGraph.LineObj = dragObj
 
@@ -310,8 +310,8 @@ Public Class PaceCarEdit
                 Dim d As ZedGraph.PointPair = dragObj
                 Windows.Forms.Cursor.Current = Windows.Forms.Cursors.HSplit
                 'Check for a change across all points, only applies to the first curve index
-                w1 = Math.Min(v1.Location.X, v2.Location.X)
-                w2 = Math.Max(v1.Location.X, v2.Location.X)
+                rangeStart = Math.Min(v1.Location.X, v2.Location.X)
+                rangeEnd = Math.Max(v1.Location.X, v2.Location.X)
                 ThrottleChart.GraphPane.ReverseTransform(e.Location, vx, vy)
                 If vy < 0 Then
                     vy = 0
@@ -321,10 +321,10 @@ Public Class PaceCarEdit
                 vy = Math.Round(vy)
                 ' Only the chart points move here, so the curve previews the drag; PCThrottle is
                 ' updated on mouse up.
-                If (d.X >= w1 AndAlso d.X <= w2) Then
+                If (d.X >= rangeStart AndAlso d.X <= rangeEnd) Then
                     'We need to account for moving a section of points
                     For i As Integer = 0 To PaceCar.PCThrottle.Count(3) - 1
-                        If (i / 10 >= w1 AndAlso i / 10 <= w2) Then
+                        If (i / 10 >= rangeStart AndAlso i / 10 <= rangeEnd) Then
                             'We need to change this one
                             ThrottleChart.GraphPane.CurveList(0).Points(i).Y = vy
                         End If
