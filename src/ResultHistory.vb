@@ -382,8 +382,8 @@ Partial Public Class ResultHistory
         Dim myCurve As LineItem
         Dim bar As BoxObj
         Dim bandLabel As TextObj
-        Dim lo As LineObj
-        Dim tt As TextObj
+        Dim avgLine As LineObj
+        Dim avgLabel As TextObj
 
 
         ' Clear the plot area
@@ -570,22 +570,22 @@ Partial Public Class ResultHistory
 
             If ovrLap > 0 Then
 
-                lo = New LineObj(Color.Green, 0, ovrLap / 1000, 1, ovrLap / 1000)
-                lo.Location.CoordinateFrame = CoordType.XChartFractionYScale
-                lo.ZOrder = ZOrder.A_InFront
-                lo.Line.Width = 2
-                lo.Line.Style = Drawing2D.DashStyle.Dot
-                Graph2.GraphPane.GraphObjList.Add(lo)
+                avgLine = New LineObj(Color.Green, 0, ovrLap / 1000, 1, ovrLap / 1000)
+                avgLine.Location.CoordinateFrame = CoordType.XChartFractionYScale
+                avgLine.ZOrder = ZOrder.A_InFront
+                avgLine.Line.Width = 2
+                avgLine.Line.Style = Drawing2D.DashStyle.Dot
+                Graph2.GraphPane.GraphObjList.Add(avgLine)
 
-                tt = New TextObj("Overall Average", 0, ovrLap / 1000)
-                tt.Location.CoordinateFrame = CoordType.XChartFractionYScale
-                tt.ZOrder = ZOrder.A_InFront
-                tt.FontSpec.FontColor = Color.Green
-                tt.Location.AlignV = AlignV.Bottom
-                tt.Location.AlignH = AlignH.Left
-                tt.FontSpec.Border.IsVisible = False
-                tt.FontSpec.Fill.IsVisible = False
-                Graph2.GraphPane.GraphObjList.Add(tt)
+                avgLabel = New TextObj("Overall Average", 0, ovrLap / 1000)
+                avgLabel.Location.CoordinateFrame = CoordType.XChartFractionYScale
+                avgLabel.ZOrder = ZOrder.A_InFront
+                avgLabel.FontSpec.FontColor = Color.Green
+                avgLabel.Location.AlignV = AlignV.Bottom
+                avgLabel.Location.AlignH = AlignH.Left
+                avgLabel.FontSpec.Border.IsVisible = False
+                avgLabel.FontSpec.Fill.IsVisible = False
+                Graph2.GraphPane.GraphObjList.Add(avgLabel)
 
             End If
 
