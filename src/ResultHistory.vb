@@ -107,8 +107,8 @@ Partial Public Class ResultHistory
             rdr = cmd.ExecuteReader
 
             Do While rdr.Read
-                dateNode = dRoot.Nodes.Add(rdr(0), rdr(1), 3, 3)
-                dateNode.Tag = rdr(0)
+                idNode = dRoot.Nodes.Add(rdr(0), rdr(1), 3, 3)
+                idNode.Tag = rdr(0)
             Loop
 
             rdr.Close()
@@ -117,8 +117,8 @@ Partial Public Class ResultHistory
             rdr = cmd.ExecuteReader
 
             Do While rdr.Read
-                dateNode = cRoot.Nodes.Add(rdr(0), rdr(1), 4, 4)
-                dateNode.Tag = rdr(0)
+                idNode = cRoot.Nodes.Add(rdr(0), rdr(1), 4, 4)
+                idNode.Tag = rdr(0)
             Loop
 
             rdr.Close()
@@ -375,15 +375,15 @@ Partial Public Class ResultHistory
         Dim rdr As OleDbDataReader
         Dim maxList, avgList As New PointPairList
         Dim row, cnt, lapCount, totalLaps As Integer
-        Dim minLap, avgLap, ovrLap As Decimal
+        Dim bandHeight, avgLap, ovrLap As Decimal
         Dim totalMax, totalMin, tmpMax, tmpMin, tmpTime, totalTime As Long
         Dim xStrings() As String
         Dim myHiLowCurve As HiLowBarItem
         Dim myCurve As LineItem
         Dim bar As BoxObj
-        Dim bb As TextObj
-        Dim lo As LineObj
-        Dim tt As TextObj
+        Dim bandLabel As TextObj
+        Dim avgLine As LineObj
+        Dim avgLabel As TextObj
 
 
         ' Clear the plot area
@@ -514,12 +514,12 @@ Partial Public Class ResultHistory
 
             ' The band height is a tenth of the spread between overall max and min, in seconds: 90
             ' s and 70 s give 2 s.
-            minLap = ((totalMax / 1000) - (totalMin / 1000)) / 10
+            bandHeight = ((totalMax / 1000) - (totalMin / 1000)) / 10
 
             If totalMax > 0 Then
                 ' X runs as a fraction of the chart width (0 to 1) and Y in scale units. The
-                ' band's top edge sits at the overall maximum and it extends minLap downward.
-                bar = New BoxObj(0, totalMax / 1000, 1, minLap, Color.Empty, Color.FromArgb(255, 128, 128))
+                ' band's top edge sits at the overall maximum and it extends bandHeight downward.
+                bar = New BoxObj(0, totalMax / 1000, 1, bandHeight, Color.Empty, Color.FromArgb(255, 128, 128))
                 bar.Location.CoordinateFrame = CoordType.XChartFractionYScale
                 bar.Location.AlignH = AlignH.Left
                 bar.Location.AlignV = AlignV.Top
@@ -527,21 +527,21 @@ Partial Public Class ResultHistory
                 bar.ZOrder = ZOrder.F_BehindGrid
                 Graph2.GraphPane.GraphObjList.Add(bar)
 
-                bb = New TextObj("Overall Maximum", 0, totalMax / 1000)
-                bb.Location.CoordinateFrame = CoordType.XChartFractionYScale
-                bb.ZOrder = ZOrder.A_InFront
-                bb.FontSpec.FontColor = Color.Red
-                bb.Location.AlignV = AlignV.Bottom
-                bb.Location.AlignH = AlignH.Left
-                bb.FontSpec.Border.IsVisible = False
-                bb.FontSpec.Fill.IsVisible = False
-                Graph2.GraphPane.GraphObjList.Add(bb)
+                bandLabel = New TextObj("Overall Maximum", 0, totalMax / 1000)
+                bandLabel.Location.CoordinateFrame = CoordType.XChartFractionYScale
+                bandLabel.ZOrder = ZOrder.A_InFront
+                bandLabel.FontSpec.FontColor = Color.Red
+                bandLabel.Location.AlignV = AlignV.Bottom
+                bandLabel.Location.AlignH = AlignH.Left
+                bandLabel.FontSpec.Border.IsVisible = False
+                bandLabel.FontSpec.Fill.IsVisible = False
+                Graph2.GraphPane.GraphObjList.Add(bandLabel)
             End If
 
             If totalMin > 0 Then
-                ' The top edge is at totalMin + minLap with the same height, so this band covers
-                ' the overall minimum up to one band above it.
-                bar = New BoxObj(0, (totalMin / 1000) + minLap, 1, minLap, Color.Empty, Color.FromArgb(128, 128, 255))
+                ' The top edge is at totalMin + bandHeight with the same height, so this band
+                ' covers the overall minimum up to one band above it.
+                bar = New BoxObj(0, (totalMin / 1000) + bandHeight, 1, bandHeight, Color.Empty, Color.FromArgb(128, 128, 255))
                 bar.Location.CoordinateFrame = CoordType.XChartFractionYScale
                 bar.Location.AlignH = AlignH.Left
                 bar.Location.AlignV = AlignV.Top
@@ -549,15 +549,15 @@ Partial Public Class ResultHistory
                 bar.ZOrder = ZOrder.F_BehindGrid
                 Graph2.GraphPane.GraphObjList.Add(bar)
 
-                bb = New TextObj("Overall Minimum", 0, totalMin / 1000)
-                bb.Location.CoordinateFrame = CoordType.XChartFractionYScale
-                bb.ZOrder = ZOrder.A_InFront
-                bb.FontSpec.FontColor = Color.Blue
-                bb.Location.AlignV = AlignV.Top
-                bb.Location.AlignH = AlignH.Left
-                bb.FontSpec.Border.IsVisible = False
-                bb.FontSpec.Fill.IsVisible = False
-                Graph2.GraphPane.GraphObjList.Add(bb)
+                bandLabel = New TextObj("Overall Minimum", 0, totalMin / 1000)
+                bandLabel.Location.CoordinateFrame = CoordType.XChartFractionYScale
+                bandLabel.ZOrder = ZOrder.A_InFront
+                bandLabel.FontSpec.FontColor = Color.Blue
+                bandLabel.Location.AlignV = AlignV.Top
+                bandLabel.Location.AlignH = AlignH.Left
+                bandLabel.FontSpec.Border.IsVisible = False
+                bandLabel.FontSpec.Fill.IsVisible = False
+                Graph2.GraphPane.GraphObjList.Add(bandLabel)
             End If
 
             If totalLaps > 0 Then
@@ -570,22 +570,22 @@ Partial Public Class ResultHistory
 
             If ovrLap > 0 Then
 
-                lo = New LineObj(Color.Green, 0, ovrLap / 1000, 1, ovrLap / 1000)
-                lo.Location.CoordinateFrame = CoordType.XChartFractionYScale
-                lo.ZOrder = ZOrder.A_InFront
-                lo.Line.Width = 2
-                lo.Line.Style = Drawing2D.DashStyle.Dot
-                Graph2.GraphPane.GraphObjList.Add(lo)
+                avgLine = New LineObj(Color.Green, 0, ovrLap / 1000, 1, ovrLap / 1000)
+                avgLine.Location.CoordinateFrame = CoordType.XChartFractionYScale
+                avgLine.ZOrder = ZOrder.A_InFront
+                avgLine.Line.Width = 2
+                avgLine.Line.Style = Drawing2D.DashStyle.Dot
+                Graph2.GraphPane.GraphObjList.Add(avgLine)
 
-                tt = New TextObj("Overall Average", 0, ovrLap / 1000)
-                tt.Location.CoordinateFrame = CoordType.XChartFractionYScale
-                tt.ZOrder = ZOrder.A_InFront
-                tt.FontSpec.FontColor = Color.Green
-                tt.Location.AlignV = AlignV.Bottom
-                tt.Location.AlignH = AlignH.Left
-                tt.FontSpec.Border.IsVisible = False
-                tt.FontSpec.Fill.IsVisible = False
-                Graph2.GraphPane.GraphObjList.Add(tt)
+                avgLabel = New TextObj("Overall Average", 0, ovrLap / 1000)
+                avgLabel.Location.CoordinateFrame = CoordType.XChartFractionYScale
+                avgLabel.ZOrder = ZOrder.A_InFront
+                avgLabel.FontSpec.FontColor = Color.Green
+                avgLabel.Location.AlignV = AlignV.Bottom
+                avgLabel.Location.AlignH = AlignH.Left
+                avgLabel.FontSpec.Border.IsVisible = False
+                avgLabel.FontSpec.Fill.IsVisible = False
+                Graph2.GraphPane.GraphObjList.Add(avgLabel)
 
             End If
 
@@ -832,15 +832,15 @@ Partial Public Class ResultHistory
         Dim curve As Integer
         Dim lineCurve As LineItem
         Dim pane As GraphPane
-        Dim gGList As Collection
+        Dim graphList As Collection
         Dim graph As ZedGraphControl
 
-        gGList = New Collection
+        graphList = New Collection
         ' Only these two graphs draw one line per result.
-        gGList.Add(Graph1)
-        gGList.Add(Graph4)
+        graphList.Add(Graph1)
+        graphList.Add(Graph4)
 
-        For Each graph In gGList
+        For Each graph In graphList
 
             pane = graph.GraphPane
 
