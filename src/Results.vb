@@ -23,17 +23,16 @@ Public Class Results
     Public Sub RefreshGraphs()
 
         Dim C As Car
-        Dim c2 As Car
+        Dim C2 As Car
         Dim ts As Long
-        Dim i, j, L As Integer
-        Dim L1 As Integer = 0
-        Dim C1 As Integer = 0
+        Dim i, L As Integer
+        Dim maxLaps As Integer = 0
+        Dim seriesCount As Integer = 0
 
-        ' C1 is the number of series and L1 the number of points, so each data array fits the car
-        ' with the most laps.
+        ' One series for each car with laps, and as many points as the car with the most laps.
         For Each C In Race.RaceOrder
-            If C.LapCount > 0 Then C1 += 1
-            L1 = Math.Max(L1, C.LapCount)
+            If C.LapCount > 0 Then seriesCount += 1
+            maxLaps = Math.Max(maxLaps, C.LapCount)
         Next
         '
         With Me.Chart1
@@ -49,8 +48,8 @@ Public Class Results
             .LineStyle = Drawing2D.DashStyle.Dash
             .LineWidth = 2
             .ClearData(ClearDataFlag.AllData)
-            .OpenData(COD.Values, C1, L1)
-            ' i counts only cars with laps, so series indexes run 0 to C1-1 without gaps.
+            .OpenData(COD.Values, seriesCount, maxLaps)
+            ' i counts only cars with laps, so series indexes run 0 to seriesCount - 1 without gaps.
             i = 0
             For Each C In Race.RaceOrder
                 If C.LapCount > 0 Then
@@ -83,7 +82,7 @@ Public Class Results
             .PointLabelColor = MainForm.LapLabel.ForeColor
             .ClearData(ClearDataFlag.AllData)
             ' Here the three series are best, average and worst, and each driver is a point.
-            .OpenData(COD.Values, 3, C1)
+            .OpenData(COD.Values, 3, seriesCount)
             i = 0
             For Each C In Race.RaceOrder
                 If C.LapCount > 0 Then
@@ -116,7 +115,7 @@ Public Class Results
             .PointLabels = LabelsCheckBox.Checked
             .PointLabelColor = MainForm.LapLabel.ForeColor
             .ClearData(ClearDataFlag.AllData)
-            .OpenData(COD.Values, C1, L1)
+            .OpenData(COD.Values, seriesCount, maxLaps)
             i = 0
             For Each C In Race.RaceOrder
                 If C.LapCount > 0 Then
@@ -162,7 +161,7 @@ Public Class Results
             .LineStyle = Drawing2D.DashStyle.Dash
             .LineWidth = 2
             .ClearData(ClearDataFlag.AllData)
-            .OpenData(COD.Values, C1, L1)
+            .OpenData(COD.Values, seriesCount, maxLaps)
             i = 0
             For Each C In Race.RaceOrder
                 If C.LapCount > 0 Then
